@@ -1,0 +1,66 @@
+Imports System.IO
+Imports System.Xml
+Friend Module DatabaseFunctions
+    Public Function LoadXML(ByVal XML_Path_Name As String) As WindowList
+
+        Dim SessionReturnData As New WindowList
+        Try
+            'load document
+            Dim mydoc As New XmlDocument()
+            Dim myreader As New StreamReader(XML_Path_Name)
+            Dim xml As String = myreader.ReadToEnd()
+            myreader.Close()
+            mydoc.LoadXml(xml)
+
+            'Get the list of name nodes
+            Dim xnodelist As XmlNodeList = mydoc.SelectNodes("/window_database/window")
+
+            'goes through each windows and load data
+            For Each xn As XmlNode In xnodelist
+
+                'Creates a Window named "win"
+                Dim win As New Window
+                win.ID = xn.Attributes.GetNamedItem("ID").Value
+                win.Type = xn.Attributes.GetNamedItem("type").Value
+                win.Name = xn.Attributes.GetNamedItem("name").Value
+                ' CDbl converts using the current culture, so the decimal separator in the file
+                ' must match the machine's locale.
+                win.Height = CDbl(xn.Attributes.GetNamedItem("height").Value)
+                win.Width = CDbl(xn.Attributes.GetNamedItem("width").Value)
+                win.Description = xn.Attributes.GetNamedItem("desc").Value
+                win.Edges = CInt(xn.Attributes.GetNamedItem("edges").Value)
+                win.PaneThickness = CDbl(xn.Attributes.GetNamedItem("panethickness").Value)
+                win.PreBreakMass = CDbl(xn.Attributes.GetNamedItem("premass").Value)
+                win.PostBreakMass = CDbl(xn.Attributes.GetNamedItem("postmass").Value)
+                win.Damping = CDbl(xn.Attributes.GetNamedItem("damping").Value)
+                win.Stiffness = CDbl(xn.Attributes.GetNamedItem("stiffness").Value)
+                win.Area = CDbl(xn.Attributes.GetNamedItem("area").Value)
+                win.GlassBreak = CDbl(xn.Attributes.GetNamedItem("glassbreak").Value)
+
+                Dim ResistanceTemp As New ResistanceFunction
+                ' Only the children of the window's first child node are read as curve points, in
+                ' file order, and each needs "d" and "r" attributes.
+                For Each node As XmlNode In xn.ChildNodes.Item(0)
+
+                    Dim RTemp As New ResistancePoint
+
+                    RTemp.Displacement = CDbl(node.Attributes.GetNamedItem("d").Value.ToString)
+                    RTemp.Resistance = CDbl(node.Attributes.GetNamedItem("r").Value.ToString)
+                    ResistanceTemp.Add(RTemp)
+
+                Next
+                win.ResistanceCurve = ResistanceTemp
+
+                'Adds win to the WindowList
+                SessionReturnData.Add(win)
+            Next
+            ' Grouping runs only after every window loads, and it is skipped if any read fails.
+            SessionReturnData.CompileWindowTypes()
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+
+        ' After a failure this holds the windows read before the error, possibly none.
+        Return SessionReturnData
+    End Function
+End Module
