@@ -37,4 +37,9 @@ Partial Public Class frmMain
     Public AnalysisIsDirty As Boolean = True
     Public DRC As New clsDynamicCoefficients
 
+    Public Enum Units
+        Metric
+        USCustomary
+    End Enum
+
 End Class

@@ -698,7 +698,6 @@ Partial Class frmMain
         '
         'prgSubstrateProperties
         '
-        Me.prgSubstrateProperties.DisabledItemForeColor = System.Drawing.SystemColors.ControlText
         Me.prgSubstrateProperties.Dock = System.Windows.Forms.DockStyle.Fill
         Me.prgSubstrateProperties.LineColor = System.Drawing.SystemColors.ControlDark
         Me.prgSubstrateProperties.Location = New System.Drawing.Point(1, 22)

@@ -1,5 +1,3 @@
-Imports ZedGraph
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
