@@ -98,7 +98,7 @@ Imports System.ComponentModel
         End Get
         Set(ByVal value As Double)
             Me._xV = value
-            OnNotifyChanged("xV1")
+            OnNotifyChanged("xV")
         End Set
     End Property
 
@@ -118,7 +118,7 @@ Imports System.ComponentModel
         End Get
         Set(ByVal value As Double)
             Me._AnchorDiameter = value
-            OnNotifyChanged("NumLeftRightAnchors")
+            OnNotifyChanged("AnchorDiameter")
         End Set
     End Property
 

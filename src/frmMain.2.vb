@@ -37,6 +37,291 @@ Partial Public Class frmMain
     Public AnalysisIsDirty As Boolean = True
     Public DRC As New clsDynamicCoefficients
 
+    ''' <summary>The window database shipped beside the program.</summary>
+    Public ReadOnly DatabasePath As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "WindowDatabase.xml")
+
+    ''' <summary>Asks the user for one value (prompt, title); an empty answer cancels. Tests replace it.</summary>
+    Friend AskUser As Func(Of String, String, String) = Function(prompt, title) InputBox(prompt, title)
+
+    ''' <summary>Asks the user for a window database file to import; an empty answer cancels. Tests replace it.</summary>
+    Friend ChooseFile As Func(Of String) =
+        Function()
+            Using dlg As New OpenFileDialog With {.Filter = "Window database (*.xml)|*.xml|All files (*.*)|*.*"}
+                Return If(dlg.ShowDialog() = DialogResult.OK, dlg.FileName, "")
+            End Using
+        End Function
+
+    ''' <summary>The film/laminate edge attachments in the order of Window.Edges (0 to 3).</summary>
+    Private ReadOnly EdgeTypes As String() = {"All four edges", "Vertical edges", "Horizontal edges", "Not attached"}
+
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        WindowList = LoadXML(DatabasePath)
+        DRC.LoadDynamicCoefficients()
+        cboEdgeType.Items.AddRange(EdgeTypes)
+        RefreshWindowChoices()
+        For Each s As Substrate In [Enum].GetValues(GetType(Substrate))
+            cboSubstrate.Items.Add(GetDescription(s))
+        Next
+        For Each s As SubstratedSupportedEdges In [Enum].GetValues(GetType(SubstratedSupportedEdges))
+            cboSubstrateBending.Items.Add(GetDescription(s))
+        Next
+        cboPressureType.SelectedIndex = 0
+        InitializeGraphs()
+        BindAnalysis()
+        ShowStatus("No analysis run yet.", 0)
+        tssVersion.Text = "Version " & GetType(frmMain).Assembly.GetName().Version.ToString(3)
+    End Sub
+
+    Private Sub InitializeGraphs()
+        For Each g In {gphWindowResistanceCurve, gphSubstrateResistance, gphPressure, gphDisplacementTimeHistories, gphDynamicReactions, gphWindowHysteresis, gphSubstrateHysteresis, gphAnchorDesign}
+            g.GraphPane.CurveList.Clear()
+            g.GraphPane.GraphObjList.Clear()
+        Next
+        initializeGraph(gphWindowResistanceCurve, "Displacement, δ (mm)", "Resistance, R (kN)", "Window Resistance")
+        initializeGraph(gphSubstrateResistance, "Displacement, δ (mm)", "Resistance, R (kN)", "Substrate Resistance", "Load-mass factor, kLM")
+        initializeGraph(gphPressure, "Time (ms)", "Pressure (kPa)", "Blast Pressure")
+        initializeGraph(gphDisplacementTimeHistories, "Time (ms)", "Displacement (mm)", "Displacement Time-Histories")
+        initializeGraph(gphDynamicReactions, "Time (ms)", "Edge reaction (kN)", "Dynamic Reactions")
+        initializeGraph(gphWindowHysteresis, "Displacement, δ (mm)", "Resistance, R (kN)", "Window Hysteresis")
+        initializeGraph(gphSubstrateHysteresis, "Displacement, δ (mm)", "Resistance, R (kN)", "Substrate Hysteresis")
+        initializeAnchorGraph(gphAnchorDesign, "Anchor Design")
+    End Sub
+
+    ''' <summary>Binds the input boxes to the current analysis, replacing earlier bindings.</summary>
+    Private Sub BindAnalysis()
+        With AnchorAnalysis
+            Bind(txtAnalysisTitle, .GeneralInformation, "AnalysisTitle")
+            Bind(txtProjectName, .GeneralInformation, "ProjectName")
+            Bind(txtAnalyst, .GeneralInformation, "Author")
+            Bind(txtCustomerName, .GeneralInformation, "Customer")
+            Bind(txtComments, .GeneralInformation, "Comments")
+            Bind(txtTimeStep, .TDOFProperties, "TimeStep")
+            Bind(txtMaxAnalysisTime, .TDOFProperties, "MaxTime")
+            Bind(txtNumLeftRightAnchors, .AnchorDesign, "NumLeftRightAnchors")
+            Bind(txtNumTopBottomAnchors, .AnchorDesign, "NumTopBottomAnchors")
+            Bind(txtxV, .AnchorDesign, "xV")
+            Bind(txtxT, .AnchorDesign, "xT")
+            Bind(txtAnchorDiameter, .AnchorDesign, "AnchorDiameter")
+            Bind(txtSafetyFactor, .AnchorDesign, "SafetyFactor")
+            Bind(txtfs, .AnchorDesign, "fs")
+            Bind(txtMaterialIncrease, .AnchorDesign, "MaterialIncrease")
+        End With
+    End Sub
+
+    Private Shared Sub Bind(ctl As Control, source As Object, member As String)
+        ctl.DataBindings.Clear()
+        ctl.DataBindings.Add("Text", source, member, True, DataSourceUpdateMode.OnPropertyChanged)
+    End Sub
+
+    Private Sub ShowStatus(message As String, imageIndex As Integer)
+        tssStatus.Text = message
+        tssStatus.Image = imglMain.Images(imageIndex)
+    End Sub
+
+    ''' <summary>
+    ''' Lists each browsable property of the items in rtxtMain, under its category: display name and
+    ''' its text, as a property grid would show them.
+    ''' </summary>
+    Friend Sub ShowProperties(ParamArray items As Object())
+        Dim text As New Text.StringBuilder
+        For Each item In items
+            Dim category As String = Nothing
+            Dim properties = ComponentModel.TypeDescriptor.GetProperties(item, New Attribute() {ComponentModel.BrowsableAttribute.Yes})
+            For Each p In properties.Cast(Of ComponentModel.PropertyDescriptor)().OrderBy(Function(x) x.Category)
+                If p.Category <> category Then
+                    category = p.Category
+                    text.AppendLine(category)
+                End If
+                text.AppendLine("    " & p.DisplayName & ": " & Convert.ToString(p.GetValue(item)))
+            Next
+        Next
+        rtxtMain.Text = text.ToString()
+        rtxtMain.BringToFront()
+    End Sub
+
+    Private Sub RefreshWindowChoices()
+        Dim current = cboWindowType.SelectedItem
+        cboWindowType.Items.Clear()
+        cboWindowType.Items.AddRange(WindowList.WindowTypes.ToArray())
+        If current IsNot Nothing AndAlso cboWindowType.Items.Contains(current) Then cboWindowType.SelectedItem = current
+    End Sub
+
+    Private Shared Function SizeText(w As Window) As String
+        Return w.Height.ToString("0") & "×" & w.Width.ToString("0")
+    End Function
+
+    Private Sub WindowTypeOrEdges_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboWindowType.SelectedIndexChanged, cboEdgeType.SelectedIndexChanged
+        cboAspectRatio.Items.Clear()
+        For Each w In WindowList.Where(Function(x) x.Type = CStr(cboWindowType.SelectedItem) AndAlso x.Edges = cboEdgeType.SelectedIndex)
+            If Not cboAspectRatio.Items.Contains(SizeText(w)) Then cboAspectRatio.Items.Add(SizeText(w))
+        Next
+    End Sub
+
+    ''' <summary>The window named by the chosen type, attachment and size, or Nothing.</summary>
+    Friend Function SelectedWindow() As Window
+        Return WindowList.Find(Function(w) w.Type = CStr(cboWindowType.SelectedItem) AndAlso w.Edges = cboEdgeType.SelectedIndex AndAlso SizeText(w) = CStr(cboAspectRatio.SelectedItem))
+    End Function
+
+    Private Sub cboAspectRatio_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboAspectRatio.SelectedIndexChanged
+        Dim win = SelectedWindow()
+        If win Is Nothing Then Return
+        AnchorAnalysis.SelectedWindowID = win.ID
+        lblSelectedID.Text = "Selected window ID: " & win.ID
+        With AnchorAnalysis.WindowSummary
+            .WindowType = win.Type
+            .AttachmentType = EdgeTypes(win.Edges)
+            .WindowHeight = win.Height
+            .WindowWidth = win.Width
+            .WindowAR = win.Height / win.Width
+            .WindowArea = win.Area
+            .PreBreakMass = win.PreBreakMass
+            .PostBreakMass = win.PostBreakMass
+            .WindowDampingRatio = win.Damping
+            .WindowStiffness = win.Stiffness
+            .GlassBreakDisplacement = win.GlassBreak
+        End With
+        gphWindowResistanceCurve.GraphPane.CurveList.Clear()
+        gphWindowResistanceCurve.GraphPane.GraphObjList.Clear()
+        plotData(gphWindowResistanceCurve, win.ResistanceCurve, "Window resistance")
+        plotGlassBreakDot(gphWindowResistanceCurve, win.GlassBreak, ResistanceAt(win.ResistanceCurve, win.GlassBreak), "Glass break")
+        gphWindowResistanceCurve.BringToFront()
+        DrawWindowOutline(gphAnchorDesign, win.Height, win.Width, win.Edges)
+        lblSubstratePropertiesWarning.Visible = False
+        ShowProperties(AnchorAnalysis.WindowSummary)
+        AnalysisIsDirty = True
+    End Sub
+
+    ''' <summary>Resistance (kN) of a database curve at displacement d (mm).</summary>
+    Private Shared Function ResistanceAt(curve As ResistanceFunction, d As Double) As Double
+        Dim table(curve.Count - 1, 1) As Double
+        For i = 0 To curve.Count - 1
+            table(i, 0) = curve(i).Displacement
+            table(i, 1) = curve(i).Resistance
+        Next
+        Return Functions.Linterp_Standard_Binary_Search(table, 0, 1, d, curve.Count)
+    End Function
+
+    Private Sub GraphView_Click(sender As Object, e As EventArgs) Handles tsbPressure.Click, tsbWindowResistance.Click, tsbSubstrateResistance.Click, tsbWindowHysteresis.Click, tsbSubstrateHysteresis.Click, tsbDisplacementTimeHistories.Click, tsbDynamicReactions.Click
+        Dim views As New Dictionary(Of Object, ZedGraphControl) From {
+            {tsbPressure, gphPressure}, {tsbWindowResistance, gphWindowResistanceCurve}, {tsbSubstrateResistance, gphSubstrateResistance},
+            {tsbWindowHysteresis, gphWindowHysteresis}, {tsbSubstrateHysteresis, gphSubstrateHysteresis},
+            {tsbDisplacementTimeHistories, gphDisplacementTimeHistories}, {tsbDynamicReactions, gphDynamicReactions}}
+        views(sender).BringToFront()
+    End Sub
+
+    Private Sub tsbNewAnalysis_Click(sender As Object, e As EventArgs) Handles tsbNewAnalysis.Click
+        AnchorAnalysis = New clsAnchorAnalysis(Units.Metric)
+        BindAnalysis()
+        InitializeGraphs()
+        cboWindowType.SelectedIndex = -1
+        cboEdgeType.SelectedIndex = -1
+        lblSelectedID.Text = "Selected window ID"
+        lblSubstratePropertiesWarning.Visible = True
+        rtxtMain.Clear()
+        lstvPreBreak.Items.Clear()
+        lstvPostBreak.Items.Clear()
+        ShowStatus("No analysis run yet.", 0)
+        AnalysisIsDirty = True
+    End Sub
+
+    Private Sub AboutBPCToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutBPCToolStripMenuItem.Click
+        Using f As New frmAbout
+            f.ShowDialog(Me)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Opens a page, video or address with the system's default program; a relative path is taken
+    ''' from the program's folder. An empty target is reported in the status bar and opens nothing.
+    ''' </summary>
+    Friend Function OpenTarget(target As String, what As String) As Boolean
+        If String.IsNullOrWhiteSpace(target) Then
+            tssStatus.Text = "No " & what & " is set in the program's settings."
+            Return False
+        End If
+        If Not target.Contains(":") AndAlso Not IO.Path.IsPathRooted(target) Then
+            target = IO.Path.Combine(IO.Path.GetDirectoryName(DatabasePath), target)
+        End If
+        Try
+            Process.Start(target)
+            Return True
+        Catch ex As Exception
+            tssStatus.Text = "Could not open " & target & ": " & ex.Message
+            Return False
+        End Try
+    End Function
+
+    Private Sub Help_Click(sender As Object, e As EventArgs) Handles ViewHelpToolStripMenuItem.Click, tsbHelp.Click
+        OpenTarget(My.Settings.HelpPage, "help page")
+    End Sub
+
+    Private Sub TechnicalManualToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TechnicalManualToolStripMenuItem.Click
+        OpenTarget(My.Settings.TechnicalManual, "technical manual")
+    End Sub
+
+    Private Sub TutorialVideo_Click(sender As Object, e As EventArgs) Handles TutorialVideoToolStripMenuItem.Click, tsbTutorialVideo.Click
+        OpenTarget(My.Settings.TutorialVideo, "tutorial video")
+    End Sub
+
+    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
+        OpenTarget(My.Settings.ContactAddress, "contact address")
+    End Sub
+
+    Private Sub ReportABugToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ReportABugToolStripMenuItem.Click
+        OpenTarget(My.Settings.BugReportAddress, "bug report address")
+    End Sub
+
+    Private Sub tssVersion_Click(sender As Object, e As EventArgs) Handles tssVersion.Click
+        OpenTarget(My.Settings.VersionPage, "version page")
+    End Sub
+
+    Private Sub btnViewRawDatabase_Click(sender As Object, e As EventArgs) Handles btnViewRawDatabase.Click
+        rtxtMain.Text = IO.File.ReadAllText(DatabasePath)
+        rtxtMain.BringToFront()
+    End Sub
+
+    ''' <summary>Opens the database with the system's default program and, once that closes, reads it again.</summary>
+    Private Sub ModifyDatabase_Click(sender As Object, e As EventArgs) Handles btnModifyDatabase.Click, ModifyTheDatabaseToolStripMenuItem.Click
+        Try
+            Dim editor = Process.Start(DatabasePath)
+            If editor IsNot Nothing Then editor.WaitForExit()
+        Catch ex As Exception
+            tssStatus.Text = "Could not open " & DatabasePath & ": " & ex.Message
+            Return
+        End Try
+        WindowList = LoadXML(DatabasePath)
+        RefreshWindowChoices()
+    End Sub
+
+    Private Sub AddNewWindow_Click(sender As Object, e As EventArgs) Handles btnAddNewWindow.Click, AddNewWindowToolStripMenuItem.Click
+        Dim questions = {"Window ID:", "Window type:", "Height (mm):", "Width (mm):",
+                         "Film/laminate edge attachment (0 all four edges, 1 vertical, 2 horizontal, 3 not attached):", "Area (m²):"}
+        Dim answers As New List(Of String)
+        For Each q In questions
+            Dim answer = AskUser(q, "Add new window")
+            If answer = "" Then Return
+            answers.Add(answer)
+        Next
+        Dim height, width, area As Double
+        Dim edges As Integer
+        If Not (Double.TryParse(answers(2), height) AndAlso Double.TryParse(answers(3), width) AndAlso Integer.TryParse(answers(4), edges) AndAlso
+                edges >= 0 AndAlso edges < EdgeTypes.Length AndAlso Double.TryParse(answers(5), area)) Then
+            tssStatus.Text = "The window was not added: height, width and area must be numbers, and the attachment 0 to 3."
+            Return
+        End If
+        WindowList.Add(answers(0), answers(1), height, width, edges, area)
+        WindowList.CompileWindowTypes()
+        RefreshWindowChoices()
+    End Sub
+
+    Private Sub ImportWindows_Click(sender As Object, e As EventArgs) Handles btnWingardImport.Click, ImportFromWingardToolStripMenuItem.Click
+        Dim file = ChooseFile()
+        If file = "" Then Return
+        WindowList.AddRange(LoadXML(file))
+        WindowList.CompileWindowTypes()
+        RefreshWindowChoices()
+    End Sub
+
     Public Enum Units
         Metric
         USCustomary
