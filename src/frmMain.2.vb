@@ -65,7 +65,6 @@ Partial Public Class frmMain
         For Each s As SubstratedSupportedEdges In [Enum].GetValues(GetType(SubstratedSupportedEdges))
             cboSubstrateBending.Items.Add(GetDescription(s))
         Next
-        cboPressureType.SelectedIndex = 0
         InitializeGraphs()
         BindAnalysis()
         ShowStatus("No analysis run yet.", 0)
@@ -105,12 +104,24 @@ Partial Public Class frmMain
             Bind(txtSafetyFactor, .AnchorDesign, "SafetyFactor")
             Bind(txtfs, .AnchorDesign, "fs")
             Bind(txtMaterialIncrease, .AnchorDesign, "MaterialIncrease")
+            For Each b In {(txtTotalMass, "TotalMass"), (txtNetLoadedArea, "NetLoadedArea"), (txtYieldDisplacement, "YieldDisplacement"),
+                           (txtYieldResistance, "YieldResistance"), (txtkLMe, "kLMe"), (txtkLMp, "kLMp"), (txtDampingRatioCustom, "DampingRatio"),
+                           (txtThickness, "Thickness"), (txtSubstrateStrength, "Strength"), (txtSubstrateHeight, "Height"), (txtSubstrateWidth, "Width")}
+                Bind(b.Item1, .SubstrateProperties, b.Item2)
+            Next
+            For Each b In {(txtPeakPosPr, "PeakPositivePressure"), (txtPosIr, "PositiveImpulse"), (txtPeakNegPr, "PeakNegativePressure"),
+                           (txtNegIr, "NegativeImpulse"), (txtTNTMass, "TNTMass"), (txtStandoff, "Standoff")}
+                Bind(b.Item1, .TDOFProperties.Pressure, b.Item2)
+            Next
         End With
+        ShowSubstrateAndLoad()
     End Sub
 
+    ''' <summary>Binds a box's text to a property: as it is typed for texts, when it is left (and checked) for numbers.</summary>
     Private Shared Sub Bind(ctl As Control, source As Object, member As String)
+        Dim mode = If(TypeOf source Is clsGeneralInformation, DataSourceUpdateMode.OnPropertyChanged, DataSourceUpdateMode.OnValidation)
         ctl.DataBindings.Clear()
-        ctl.DataBindings.Add("Text", source, member, True, DataSourceUpdateMode.OnPropertyChanged)
+        ctl.DataBindings.Add("Text", source, member, True, mode)
     End Sub
 
     Private Sub ShowStatus(message As String, imageIndex As Integer)
@@ -185,6 +196,8 @@ Partial Public Class frmMain
         plotData(gphWindowResistanceCurve, win.ResistanceCurve, "Window resistance")
         plotGlassBreakDot(gphWindowResistanceCurve, win.GlassBreak, ResistanceAt(win.ResistanceCurve, win.GlassBreak), "Glass break")
         gphWindowResistanceCurve.BringToFront()
+        AnchorAnalysis.SubstrateProperties.WindowArea = win.Area
+        ShowSubstrate()
         DrawWindowOutline(gphAnchorDesign, win.Height, win.Width, win.Edges)
         lblSubstratePropertiesWarning.Visible = False
         ShowProperties(AnchorAnalysis.WindowSummary)
@@ -211,8 +224,8 @@ Partial Public Class frmMain
 
     Private Sub tsbNewAnalysis_Click(sender As Object, e As EventArgs) Handles tsbNewAnalysis.Click
         AnchorAnalysis = New clsAnchorAnalysis(Units.Metric)
-        BindAnalysis()
         InitializeGraphs()
+        BindAnalysis()
         cboWindowType.SelectedIndex = -1
         cboEdgeType.SelectedIndex = -1
         lblSelectedID.Text = "Selected window ID"
@@ -320,6 +333,170 @@ Partial Public Class frmMain
         WindowList.AddRange(LoadXML(file))
         WindowList.CompileWindowTypes()
         RefreshWindowChoices()
+    End Sub
+
+    ''' <summary>The label whose text names the quantity of each checked box.</summary>
+    Private Function CheckedBoxes() As Dictionary(Of TextBox, Windows.Forms.Label)
+        Return New Dictionary(Of TextBox, Windows.Forms.Label) From {
+            {txtAnchorDiameter, lbldiameter}, {txtDampingRatioCustom, Label40}, {txtMaterialIncrease, lblmaterialincreasefactors},
+            {txtMaxAnalysisTime, lblMaxAnalysisTime}, {txtNegIr, lblNegDuration}, {txtNetLoadedArea, Label37},
+            {txtNumLeftRightAnchors, Label8}, {txtNumTopBottomAnchors, Label5}, {txtPeakNegPr, lblPeakNegPr},
+            {txtPeakPosPr, lblPeakPosPr}, {txtPosIr, lblPosImpulse}, {txtSafetyFactor, lblsafetyfactor},
+            {txtStandoff, lblStandoff}, {txtSubstrateHeight, lblSubstrateHeight}, {txtSubstrateStrength, lblSubstrateStrength},
+            {txtSubstrateWidth, lblSubstrateWidth}, {txtTNTMass, lblTNTMass}, {txtThickness, lblSubstrateThickness},
+            {txtTimeStep, lblTimeStep}, {txtTotalMass, Label36}, {txtYieldDisplacement, Label34},
+            {txtYieldResistance, Label18}, {txtfs, lblmaterialstress}, {txtkLMe, Label39}, {txtkLMp, Label15},
+            {txtxT, lblxt}, {txtxV, lblxV}}
+    End Function
+
+    ''' <summary>
+    ''' Checks a numeric box when it is left: negative phase quantities must be negative, damping and
+    ''' the frame dimensions zero or more, everything else more than zero. A good value goes to the
+    ''' model through the box's binding, and the substrate or pressure graph that shows it is redrawn.
+    ''' </summary>
+    Private Sub NumericBox_Leave(sender As Object, e As EventArgs) Handles txtAnchorDiameter.Leave, txtDampingRatioCustom.Leave, txtMaterialIncrease.Leave,
+            txtMaxAnalysisTime.Leave, txtNegIr.Leave, txtNetLoadedArea.Leave, txtNumLeftRightAnchors.Leave, txtNumTopBottomAnchors.Leave, txtPeakNegPr.Leave,
+            txtPeakPosPr.Leave, txtPosIr.Leave, txtSafetyFactor.Leave, txtStandoff.Leave, txtSubstrateHeight.Leave, txtSubstrateStrength.Leave,
+            txtSubstrateWidth.Leave, txtTNTMass.Leave, txtThickness.Leave, txtTimeStep.Leave, txtTotalMass.Leave, txtYieldDisplacement.Leave,
+            txtYieldResistance.Leave, txtfs.Leave, txtkLMe.Leave, txtkLMp.Leave, txtxT.Leave, txtxV.Leave
+        Dim box = DirectCast(sender, TextBox)
+        Dim title = CheckedBoxes()(box).Text.TrimEnd(":"c, "="c)
+        Dim ok As Boolean
+        If box Is txtPeakNegPr OrElse box Is txtNegIr Then
+            ok = NegativeNumbersOnly(box, e, title)
+        ElseIf box Is txtDampingRatioCustom OrElse box Is txtxT OrElse box Is txtxV Then
+            ok = PositiveNumbersOnly(box, e, title)
+        Else
+            ok = PositiveNonzeroNumbersOnly(box, e, title)
+        End If
+        If Not ok Then Return
+        box.DataBindings(0).WriteValue()
+        AnalysisIsDirty = True
+        If box.Parent Is pnlCustomSubstrate OrElse box.Parent Is pnlPredefinedSubstrate Then
+            AnchorAnalysis.SubstrateProperties.EditedCurve = Nothing
+            ShowSubstrate()
+        ElseIf box.Parent Is panelBlastParameters OrElse box.Parent Is panelChargeWeightStandoff Then
+            ShowPressure()
+        End If
+    End Sub
+
+    ''' <summary>Shows the current substrate and load inputs, and their curves.</summary>
+    Private Sub ShowSubstrateAndLoad()
+        With AnchorAnalysis.SubstrateProperties
+            cboSubstrate.SelectedIndex = CInt(.SubstrateType)
+            cboSubstrateBending.SelectedIndex = CInt(.Supports)
+            trkbFixity.Value = CInt(.Fixity / 10)
+        End With
+        cboPressureType.SelectedIndex = CInt(AnchorAnalysis.TDOFProperties.Pressure.PressureType)
+        ShowSubstrate()
+        ShowPressure()
+    End Sub
+
+    Private Sub ShowSubstrate()
+        Dim substrate = AnchorAnalysis.SubstrateProperties
+        prgSubstrateProperties.SelectedObject = substrate
+        gphSubstrateResistance.GraphPane.CurveList.Clear()
+        plotResistanceCurve(gphSubstrateResistance, substrate.ResistanceCurve().GetRd_kLM, "Substrate", "Resistance", "kLM")
+    End Sub
+
+    Private Sub cboSubstrate_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboSubstrate.SelectedIndexChanged
+        If cboSubstrate.SelectedIndex < 0 Then Return
+        Dim type = CType(cboSubstrate.SelectedIndex, Substrate)
+        pnlCustomSubstrate.Visible = type = Substrate.CustomElastic
+        pnlPredefinedSubstrate.Visible = type <> Substrate.CustomElastic
+        If AnchorAnalysis.SubstrateProperties.SubstrateType = type Then Return
+        AnchorAnalysis.SubstrateProperties.SubstrateType = type
+        AnchorAnalysis.SubstrateProperties.EditedCurve = Nothing
+        ShowSubstrate()
+    End Sub
+
+    Private Sub cboSubstrateBending_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboSubstrateBending.SelectedIndexChanged
+        If cboSubstrateBending.SelectedIndex < 0 Then Return
+        AnchorAnalysis.SubstrateProperties.Supports = CType(cboSubstrateBending.SelectedIndex, SubstratedSupportedEdges)
+        AnchorAnalysis.SubstrateProperties.EditedCurve = Nothing
+        ShowSubstrate()
+    End Sub
+
+    Private Sub trkbFixity_ValueChanged(sender As Object, e As EventArgs) Handles trkbFixity.ValueChanged
+        Dim fixity = trkbFixity.Value * 100 \ trkbFixity.Maximum
+        lblFixity.Text = "Fixity: " & fixity & "% " & If(fixity = 0, "(Simple supports)", If(fixity = 100, "(Fixed supports)", "(Partial fixity)"))
+        AnchorAnalysis.SubstrateProperties.Fixity = fixity
+        AnchorAnalysis.SubstrateProperties.EditedCurve = Nothing
+        ShowSubstrate()
+    End Sub
+
+    ''' <summary>Edits the substrate's curve (δ mm, R kN, kLM); OK makes the edited curve the substrate's.</summary>
+    Private Sub gphSubstrateResistance_DoubleClick(sender As Object, e As EventArgs) Handles gphSubstrateResistance.DoubleClick
+        Using dlg As New frmSubtrateRd
+            For Each p In AnchorAnalysis.SubstrateProperties.ResistanceCurve().GetRd_kLM
+                dlg.grdRdkLM.Rows.Add(p.δ, p.R, p.kLM)
+            Next
+            If dlg.ShowDialog(Me) <> DialogResult.OK Then Return
+            Dim edited As New List(Of clsResistanceCurve.ResistancePoint)
+            For Each row As DataGridViewRow In dlg.grdRdkLM.Rows
+                If row.IsNewRow Then Continue For
+                edited.Add(New clsResistanceCurve.ResistancePoint With {.δ = CDbl(row.Cells(0).Value) / 1000, .R = CDbl(row.Cells(1).Value) * 1000, .kLM = CDbl(row.Cells(2).Value)})
+            Next
+            AnchorAnalysis.SubstrateProperties.EditedCurve = edited
+            ShowSubstrate()
+        End Using
+    End Sub
+
+    Private Sub ShowPressure()
+        gphPressure.GraphPane.CurveList.Clear()
+        plotData(gphPressure, AnchorAnalysis.TDOFProperties.Pressure.GetAppliedPressure(), "Pressure", 0, 1, True)
+    End Sub
+
+    Private Sub cboPressureType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboPressureType.SelectedIndexChanged
+        If cboPressureType.SelectedIndex < 0 Then Return
+        panelBlastParameters.Visible = cboPressureType.SelectedIndex = clsPressure.PressureTypes.PressureImpulse
+        panelChargeWeightStandoff.Visible = cboPressureType.SelectedIndex = clsPressure.PressureTypes.TNTStandoff
+        grdCustomPr.Visible = cboPressureType.SelectedIndex = clsPressure.PressureTypes.Custom
+        AnchorAnalysis.TDOFProperties.Pressure.PressureType = CType(cboPressureType.SelectedIndex, clsPressure.PressureTypes)
+        AnalysisIsDirty = True
+        ShowPressure()
+    End Sub
+
+    ''' <summary>The custom history from the grid's complete rows, time (ms) and pressure (kPa).</summary>
+    Private Sub ReadCustomPressure()
+        Dim rows = grdCustomPr.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso IsNumeric(r.Cells(0).Value) AndAlso IsNumeric(r.Cells(1).Value)).ToList()
+        Dim history(Math.Max(rows.Count, 1) - 1, 1) As Double
+        For i = 0 To rows.Count - 1
+            history(i, 0) = CDbl(rows(i).Cells(0).Value)
+            history(i, 1) = CDbl(rows(i).Cells(1).Value)
+        Next
+        AnchorAnalysis.TDOFProperties.Pressure.CustomHistory = history
+        AnalysisIsDirty = True
+        ShowPressure()
+    End Sub
+
+    Private Sub grdCustomPr_Changed(sender As Object, e As EventArgs) Handles grdCustomPr.CellEndEdit, grdCustomPr.RowsRemoved
+        ReadCustomPressure()
+    End Sub
+
+    Private Sub CopyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyToolStripMenuItem.Click
+        CopyFromDGV(grdCustomPr)
+    End Sub
+
+    Private Sub PasteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PasteToolStripMenuItem.Click
+        PasteNumericDataToDGV(grdCustomPr, False)
+        ReadCustomPressure()
+    End Sub
+
+    Private Sub ClearAllToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClearAllToolStripMenuItem.Click
+        ClearDGV(grdCustomPr)
+        ReadCustomPressure()
+    End Sub
+
+    ''' <summary>Edits the current pressure history; OK makes its table the custom history.</summary>
+    Private Sub gphPressure_DoubleClick(sender As Object, e As EventArgs) Handles gphPressure.DoubleClick
+        Using dlg As New frmAppliedPressure(Units.Metric, AnchorAnalysis.TDOFProperties.Pressure.GetAppliedPressure())
+            If dlg.ShowDialog(Me) <> DialogResult.OK Then Return
+            Dim history = dlg.getPr()
+            LoadDGVDataFrom2DArray(grdCustomPr, history, history.GetLength(0), 2)
+            cboPressureType.SelectedIndex = clsPressure.PressureTypes.Custom
+            ReadCustomPressure()
+        End Using
     End Sub
 
     Public Enum Units
