@@ -100,6 +100,14 @@ Public Class clsAnchorAnalysis
             Me._WindowSummary = value
         End Set
     End Property
+    Public Property AnalysisResults() As AnalysisResults
+        Get
+            Return Me._AnalysisResults
+        End Get
+        Set(ByVal value As AnalysisResults)
+            Me._AnalysisResults = value
+        End Set
+    End Property
     Public Property GeneralInformation() As clsGeneralInformation
         Get
             Return Me._GeneralInformation

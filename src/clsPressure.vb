@@ -15,10 +15,10 @@ Public Class clsPressure
     Public Property PressureType As PressureTypes = PressureTypes.PressureImpulse
 
     ' Pressure-Impulse: peaks in kPa, impulses in kPa-ms; the negative phase is given in negative numbers.
-    Public Property PeakPositivePressure As Double = 30
-    Public Property PositiveImpulse As Double = 200
-    Public Property PeakNegativePressure As Double = -5
-    Public Property NegativeImpulse As Double = -150
+    Public Property PeakPositivePressure As Double = 20
+    Public Property PositiveImpulse As Double = 100
+    Public Property PeakNegativePressure As Double = -3
+    Public Property NegativeImpulse As Double = -50
 
     ' TNT and stand-off distance: kg and m.
     Public Property TNTMass As Double = 100

@@ -760,8 +760,8 @@ Public Class clsTDOF
 
     ''' <summary>
     ''' Returns the row with the largest 2*Va + 2*Vb from min_row to max_row - 1; max_row itself is
-    ''' never examined and ties keep the earlier row. When no later row beats the row at min_row the
-    ''' result is 0, not min_row. If min_row &gt; max_row the loop does not run and 0 is returned.
+    ''' never examined and ties keep the earlier row. If min_row &gt; max_row the loop does not run and
+    ''' 0 is returned.
     ''' </summary>
     Public Function FindRowOfMaxShearWithinRange(ByVal r As List(Of Double()), ByVal min_row As Integer, ByVal max_row As Integer) As Integer
         Dim current_max As Double
@@ -771,6 +771,7 @@ Public Class clsTDOF
             If c = min_row Then
                 'start the current max at value stored in the listr's first position
                 current_max = 2 * r(c)(12) + 2 * r(c)(14)
+                current_loc = c
             ElseIf c = max_row Then
                 Continue For
             Else
@@ -787,7 +788,7 @@ Public Class clsTDOF
 
     ''' <summary>
     ''' Same scan as FindRowOfMaxShearWithinRange but for the most negative 2*Va + 2*Vb, with the
-    ''' same exclusions and the same fallback to row 0.
+    ''' same exclusions.
     ''' </summary>
     Public Function FindRowOfMinShearWithinRange(ByVal r As List(Of Double()), ByVal min_row As Integer, ByVal max_row As Integer) As Integer
         Dim current_min As Double = 0
@@ -797,6 +798,7 @@ Public Class clsTDOF
             If c = min_row Then
                 'start the current min at value stored in the listr's first position
                 current_min = 2 * r(c)(12) + 2 * r(c)(14)
+                current_loc = c
             ElseIf c = max_row Then
                 Continue For
             Else

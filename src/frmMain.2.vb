@@ -113,6 +113,8 @@ Partial Public Class frmMain
                            (txtNegIr, "NegativeImpulse"), (txtTNTMass, "TNTMass"), (txtStandoff, "Standoff")}
                 Bind(b.Item1, .TDOFProperties.Pressure, b.Item2)
             Next
+            trkbAnchorEndFixity.Value = .AnchorDesign.AnchorEndFixity
+            chkFrameType.SetItemChecked(.AnchorDesign.FrameRigidity, True)
         End With
         ShowSubstrateAndLoad()
     End Sub
@@ -497,6 +499,290 @@ Partial Public Class frmMain
             cboPressureType.SelectedIndex = clsPressure.PressureTypes.Custom
             ReadCustomPressure()
         End Using
+    End Sub
+
+    ''' <summary>F5 runs the analysis, as the button's text promises.</summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+        If keyData = Keys.F5 Then
+            tsbRunAnchorDesign.PerformClick()
+            Return True
+        End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+
+    ''' <summary>Runs the TDOF analysis of the chosen window on the substrate under the load, then designs the anchors.</summary>
+    Private Sub tsbRunAnchorDesign_Click(sender As Object, e As EventArgs) Handles tsbRunAnchorDesign.Click
+        Dim win = WindowList.Find(Function(w) w.ID = AnchorAnalysis.SelectedWindowID)
+        If win Is Nothing Then
+            ShowStatus(lblSubstratePropertiesWarning.Text, 1)
+            Return
+        End If
+        Cursor = Cursors.WaitCursor
+        SetAnalysisProperties(win)
+        Dim watch = Stopwatch.StartNew()
+        AnchorAnalysis.TDOF.TDOF_Analysis(AnchorAnalysis.TDOFProperties, win, DRC)
+        AnchorAnalysis.TDOF.TDOFRunTime = watch.Elapsed.TotalMilliseconds
+        AnchorAnalysis.AnalysisResults = New AnalysisResults(AnchorAnalysis.SoftwareUnits)
+        DesignAnchors(win)
+        ShowResults(win)
+        Cursor = Cursors.Default
+        AnalysisIsDirty = False
+    End Sub
+
+    ''' <summary>Lite 2 from the window, in m and N; lite 1 from the substrate. The load and time settings are bound already.</summary>
+    Private Sub SetAnalysisProperties(win As Window)
+        Dim p = AnchorAnalysis.TDOFProperties
+        p.Mass2PreBreak = win.PreBreakMass
+        p.Mass2PostBreak = win.PostBreakMass
+        p.Area2 = win.Area
+        p.DampingRatio2 = win.Damping
+        p.Damping2 = 2 * win.Damping / 100 * Math.Sqrt(win.Stiffness * win.PreBreakMass)
+        p.klm2 = 1
+        p.Resistance2 = New clsResistanceCurve With {.UnloadingStiffness = win.Stiffness}
+        For Each point In win.ResistanceCurve
+            p.Resistance2.Rd_kLM.Add(New clsResistanceCurve.ResistancePoint With {.δ = point.Displacement / 1000, .R = point.Resistance * 1000, .kLM = 1})
+        Next
+        p.Resistance2.SetYieldResistance(win.GlassBreak / 1000, -win.GlassBreak / 1000)
+        p.Resistance2.ResetHystereticVariables()
+        Dim substrate = AnchorAnalysis.SubstrateProperties
+        substrate.WindowArea = win.Area
+        p.Mass1 = substrate.Mass
+        p.Area1 = substrate.LoadedArea
+        p.DampingRatio1 = substrate.DampingRatio
+        p.Damping1 = substrate.Damping
+        p.Resistance1 = substrate.ResistanceCurve()
+    End Sub
+
+    ''' <summary>The four design edge-force sets: pre-break inbound and rebound, post-break inbound and rebound.</summary>
+    Private Function DesignCases() As clsDesignEdgeForces()
+        With AnchorAnalysis.TDOF
+            Return {.PreBreakInboundForces, .PreBreakReboundForces, .PostBreakInboundForces, .PostBreakReboundForces}
+        End With
+    End Function
+
+    ''' <summary>True when the anchor resists every edge-force set that is considered in design.</summary>
+    Friend Function AnchorIsOK(a As clsIndividualAnchor) As Boolean
+        Dim oks = {a.PreInboundOK, a.PreReboundOK, a.PostInboundOK, a.PostReboundOK}
+        Dim cases = DesignCases()
+        Return Enumerable.Range(0, 4).All(Function(i) Not cases(i).ConsiderInDesign OrElse oks(i))
+    End Function
+
+    ''' <summary>The anchor's largest factored demand (MPa) over the edge-force sets considered in design.</summary>
+    Private Function MaxDemand(a As clsIndividualAnchor) As Double
+        Dim demands = {a.PreInboundFactoredDemand, a.PreReboundFactoredDemand, a.PostInboundFactoredDemand, a.PostReboundFactoredDemand}
+        Dim cases = DesignCases()
+        Return Enumerable.Range(0, 4).Where(Function(i) cases(i).ConsiderInDesign).Select(Function(i) demands(i)).DefaultIfEmpty(0).Max()
+    End Function
+
+    ''' <summary>Frame rigidity factor kr of the frame types: rigid, semi-rigid, flexible.</summary>
+    Private Shared ReadOnly FrameKr As Double() = {1.0, 0.5, 0.0}
+
+    ''' <summary>
+    ''' Anchors on the vertical (side) and horizontal (end) edges, designed for each edge-force set
+    ''' that is considered in design: Va acts on the short edges and Vb on the long ones; a broken
+    ''' window also pulls on its attached edges with the membrane tension of a two-way panel.
+    ''' </summary>
+    Private Sub DesignAnchors(win As Window)
+        Dim design = AnchorAnalysis.AnchorDesign
+        Dim shortSide = Math.Min(win.Height, win.Width)
+        design.SideAnchors = New clsAnchorList(win.Height, design.NumLeftRightAnchors, design.FrameRigidity, shortSide)
+        design.EndAnchors = New clsAnchorList(win.Width, design.NumTopBottomAnchors, design.FrameRigidity, shortSide)
+        Dim cases = DesignCases()
+        For c = 0 To 3
+            Dim f = cases(c)
+            If Not f.ConsiderInDesign Then Continue For
+            Dim tension As Double = 0
+            If c >= 2 AndAlso f.VaShortEdgeShear <> 0 AndAlso f.VbLongEdgeShear <> 0 Then
+                tension = AnchorAnalysis.TDOF.TwoWayTensionMembrane(win.AspectRatio, f.WindowDisplacement / 1000, f.WindowResistance, Math.Abs(f.VbLongEdgeShear / f.VaShortEdgeShear))
+            End If
+            ' The tension reaches only the edges that the film/laminate is attached to (Window.Edges).
+            Dim sidesAreLong = win.Height >= win.Width
+            design.SideAnchors.DesignAnchors(c, If(sidesAreLong, f.VbLongEdgeShear, f.VaShortEdgeShear), If(win.Edges <= 1, tension, 0), design, FrameKr(design.FrameRigidity))
+            design.EndAnchors.DesignAnchors(c, If(sidesAreLong, f.VaShortEdgeShear, f.VbLongEdgeShear), If(win.Edges = 0 Or win.Edges = 2, tension, 0), design, FrameKr(design.FrameRigidity))
+        Next
+        ' Each list stands for two opposite edges.
+        Dim anchors = design.SideAnchors.Concat(design.EndAnchors).ToList()
+        With AnchorAnalysis.AnalysisResults
+            .TotalNumAnchors = 2 * anchors.Count
+            .NumOKAnchors = 2 * anchors.Where(AddressOf AnchorIsOK).Count()
+            .AnchorDemandRatio = anchors.Select(AddressOf MaxDemand).DefaultIfEmpty(0).Average() / design.AnchorCapacity
+            If .NumOKAnchors = .TotalNumAnchors Then
+                .DesignStatus = "OK: every anchor resists its factored demand."
+            Else
+                .DesignStatus = "Not OK: " & (.TotalNumAnchors - .NumOKAnchors) & " of " & .TotalNumAnchors & " anchors are over-stressed."
+            End If
+        End With
+    End Sub
+
+    Private Sub ShowResults(win As Window)
+        Dim t = AnchorAnalysis.TDOF
+        Dim design = AnchorAnalysis.AnchorDesign
+        Dim results = AnchorAnalysis.AnalysisResults
+        With results
+            .TDOFRunTime = t.TDOFRunTime
+            .AnalysisStatus = t.AnalysisStatus
+            .TDOFAnalysisOK = t.TDOFAnalysisOK
+            .Failed = t.Failed
+            .GlassBreak = t.GlassBreak
+            .TimeToMaxDisplacement = t.TimeToMaxDisplacement
+            .MaxPreBreakDisplacement(.Units) = t.MaxPreBreakDisplacement
+            .MaxPreBreakResistance(.Units) = t.MaxPreBreakResistance
+            .MaxPostBreakDisplacement(.Units) = t.MaxPostBreakDisplacement
+            .MaxPostBreakResistance(.Units) = t.MaxPostBreakResistance
+            .FrameType = design.FrameRigidity.ToString()
+            .NumSideAnchors = design.NumLeftRightAnchors
+            .NumEndAnchors = design.NumTopBottomAnchors
+            .AnchorType = If(design.AnchorEndFixity = 0, 0, If(design.AnchorEndFixity = 100, 2, 1))
+            .xV1 = design.xV
+            .xV2 = design.xV
+            .xT = design.xT
+            .Framekr = FrameKr(design.FrameRigidity)
+            .SF = design.SafetyFactor
+            .AnchorDiameter = design.AnchorDiameter
+            .fs = design.fs
+            .SIFDIF = design.MaterialIncrease
+            .AnchorCapacity = design.AnchorCapacity
+        End With
+        ShowProperties(AnchorAnalysis.WindowSummary, results)
+
+        Dim reduced = t.GetReducedTDOFResults()
+        For Each g In {gphDisplacementTimeHistories, gphDynamicReactions, gphWindowHysteresis, gphSubstrateHysteresis}
+            g.GraphPane.CurveList.Clear()
+        Next
+        plotData(gphDisplacementTimeHistories, reduced, "Substrate (lite 1)", 0, 1, False, Color.Blue, 2, DashStyle.Solid, True, True, "t (ms): ", "δ (mm): ")
+        plotData(gphDisplacementTimeHistories, reduced, "Window (lite 2)", 0, 2, False, Color.Red, 2, DashStyle.Solid, True, True, "t (ms): ", "δ (mm): ")
+        plotData(gphDisplacementTimeHistories, reduced, "Window relative to substrate", 0, 3, False, Color.Green, 2, DashStyle.Dash, True, True, "t (ms): ", "δ (mm): ")
+        plotData(gphDynamicReactions, reduced, "Va, short edge", 0, 6, False, Color.Blue, 2, DashStyle.Solid, True, True, "t (ms): ", "V (kN): ")
+        plotData(gphDynamicReactions, reduced, "Vb, long edge", 0, 8, False, Color.Red, 2, DashStyle.Solid, True, True, "t (ms): ", "V (kN): ")
+        plotData(gphWindowHysteresis, t.HystereticLoop2, "Window", 0, 1, False, Color.Red, 2, DashStyle.Solid, True)
+        plotData(gphSubstrateHysteresis, t.HystereticLoop1, "Substrate", 0, 1, False, Color.Blue, 2, DashStyle.Solid, True)
+        gphWindowResistanceCurve.GraphPane.GraphObjList.Clear()
+        plotGlassBreakResistances(gphWindowResistanceCurve, t.MaxPreBreakResistance, t.MaxPostBreakResistance)
+
+        FillEdgeForces(lstvPreBreak, t.PreBreakInboundForces, t.PreBreakReboundForces)
+        FillEdgeForces(lstvPostBreak, t.PostBreakInboundForces, t.PostBreakReboundForces)
+        Dim pre = StageReaction(t.PreBreakInboundForces, t.PreBreakReboundForces)
+        Dim post = StageReaction(t.PostBreakInboundForces, t.PostBreakReboundForces)
+        lblPreBreakMessage.Text = If(pre >= post, "Pre-break edge forces govern the design.", "Pre-break edge forces do not govern the design.")
+        If Not t.GlassBreak Then
+            lblPostBreakMessage.Text = "The glass did not break: no post-break edge forces."
+        Else
+            lblPostBreakMessage.Text = If(post > pre, "Post-break edge forces govern the design.", "Post-break edge forces do not govern the design.")
+        End If
+
+        If t.Failed Then
+            ShowStatus(t.AnalysisStatus, 1)
+        ElseIf results.NumOKAnchors < results.TotalNumAnchors Then
+            ShowStatus(results.DesignStatus, 1)
+        ElseIf Not t.TDOFAnalysisOK Then
+            ShowStatus(t.AnalysisStatus, 2)
+        Else
+            ShowStatus(results.DesignStatus, 3)
+        End If
+        DrawAnchors(win)
+    End Sub
+
+    ''' <summary>Lists an inbound and a rebound edge-force set side by side.</summary>
+    Private Shared Sub FillEdgeForces(list As ListView, inbound As clsDesignEdgeForces, rebound As clsDesignEdgeForces)
+        Dim names = {"Time (ms)", "Displacement (mm)", "Resistance (kN)", "Va, short edge (kN)", "Vb, long edge (kN)", "Considered in design"}
+        Dim values = Function(f As clsDesignEdgeForces) New String() {f.Time.ToString("n1"), f.WindowDisplacement.ToString("n1"), f.WindowResistance.ToString("n1"),
+                                                                     f.VaShortEdgeShear.ToString("n2"), f.VbLongEdgeShear.ToString("n2"), If(f.ConsiderInDesign, "Yes", "No")}
+        Dim a = values(inbound), b = values(rebound)
+        list.Items.Clear()
+        For i = 0 To names.Length - 1
+            list.Items.Add(New ListViewItem({names(i), a(i), b(i)}))
+        Next
+    End Sub
+
+    ''' <summary>The larger total edge reaction, 2(|Va| + |Vb|), of a stage's sets considered in design.</summary>
+    Private Shared Function StageReaction(inbound As clsDesignEdgeForces, rebound As clsDesignEdgeForces) As Double
+        Return {inbound, rebound}.Where(Function(f) f.ConsiderInDesign).Select(Function(f) 2 * (Math.Abs(f.VaShortEdgeShear) + Math.Abs(f.VbLongEdgeShear))).DefaultIfEmpty(0).Max()
+    End Function
+
+    ''' <summary>The window outline with a mark across the frame at each anchor, green when OK and red when not.</summary>
+    Private Sub DrawAnchors(win As Window)
+        DrawWindowOutline(gphAnchorDesign, win.Height, win.Width, win.Edges)
+        Dim design = AnchorAnalysis.AnchorDesign
+        Dim h = win.Height / 2, w = win.Width / 2, tick = Math.Max(h, w) / 25
+        For Each side In {-1, 1}
+            For Each a In design.SideAnchors
+                AddAnchorMark(side * w - tick, -h + a.AnchorPosition, side * w + tick, -h + a.AnchorPosition, Tuple.Create("Side", design.SideAnchors, a))
+            Next
+            For Each a In design.EndAnchors
+                AddAnchorMark(-w + a.AnchorPosition, side * h - tick, -w + a.AnchorPosition, side * h + tick, Tuple.Create("End", design.EndAnchors, a))
+            Next
+        Next
+        gphAnchorDesign.AxisChange()
+        gphAnchorDesign.Invalidate()
+    End Sub
+
+    Private Sub AddAnchorMark(x1 As Double, y1 As Double, x2 As Double, y2 As Double, mark As Tuple(Of String, clsAnchorList, clsIndividualAnchor))
+        Dim ok = AnchorIsOK(mark.Item3)
+        Dim colour = If(ok, Color.Green, Color.Red)
+        Dim curve = gphAnchorDesign.GraphPane.AddCurve(mark.Item1 & " anchor " & mark.Item3.ID, New PointPairList({x1, x2}, {y1, y2}), colour, If(ok, SymbolType.Circle, SymbolType.XCross))
+        curve.Line.Width = 3
+        curve.Symbol.Fill = New Fill(colour)
+        curve.Tag = mark
+    End Sub
+
+    ''' <summary>The anchor list of the last anchor shown in the popup.</summary>
+    Friend PopupAnchorList As clsAnchorList
+
+    ''' <summary>A click near an anchor's mark shows its popup; elsewhere it hides it.</summary>
+    Private Sub gphAnchorDesign_MouseClick(sender As Object, e As MouseEventArgs) Handles gphAnchorDesign.MouseClick
+        Dim pane = gphAnchorDesign.GraphPane
+        Dim outline = pane.CurveList.Where(Function(c) c.Tag Is Nothing).ToList()
+        outline.ForEach(Sub(c) c.IsVisible = False)
+        Dim nearest As CurveItem = Nothing
+        Dim found = FindNearestCurve(pane, e.Location, nearest, 0)
+        outline.ForEach(Sub(c) c.IsVisible = True)
+        If found Then
+            ShowAnchorPopup(DirectCast(nearest.Tag, Tuple(Of String, clsAnchorList, clsIndividualAnchor)))
+        Else
+            pnlAnchorPopup.Visible = False
+        End If
+    End Sub
+
+    Friend Sub ShowAnchorPopup(mark As Tuple(Of String, clsAnchorList, clsIndividualAnchor))
+        Dim anchor = mark.Item3
+        Dim ok = AnchorIsOK(anchor)
+        PopupAnchorList = mark.Item2
+        lblAnchorID.Text = mark.Item1 & " Anchor: " & anchor.ID
+        lblAnchorMessage.Text = "Takes " & anchor.PercentTotalForce.ToString("n1") & " % of the edge force. Factored demand " & MaxDemand(anchor).ToString("n0") &
+            " MPa against a capacity of " & AnchorAnalysis.AnchorDesign.AnchorCapacity.ToString("n0") & " MPa: " & If(ok, "OK.", "not OK.")
+        lblAnchorMessage.ForeColor = If(ok, Color.Green, Color.Red)
+        pbxAnchor.Image = imglAnchor.Images(If(ok, 1, 0))
+        pnlAnchorPopup.Visible = True
+        pnlAnchorPopup.BringToFront()
+    End Sub
+
+    Private Sub Label31_Click(sender As Object, e As EventArgs) Handles Label31.Click
+        Dim list As New frmAnchorList With {.AnchorList = PopupAnchorList}
+        list.Show(Me)
+    End Sub
+
+    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
+        Dim forces As New frmAnchorForces
+        forces.Show(Me)
+    End Sub
+
+    Private Sub trkbAnchorEndFixity_ValueChanged(sender As Object, e As EventArgs) Handles trkbAnchorEndFixity.ValueChanged
+        Dim fixity = trkbAnchorEndFixity.Value
+        AnchorAnalysis.AnchorDesign.AnchorEndFixity = fixity
+        lblAnchorFixity.Text = "Anchor end fixity: " & fixity & "%" & vbCrLf &
+            If(fixity = 0, "Pure cantilever anchor.", If(fixity = 100, "No rotation at the anchor head.", "Partially restrained anchor head."))
+        AnalysisIsDirty = True
+    End Sub
+
+    ''' <summary>One frame type is checked at a time.</summary>
+    Private Sub chkFrameType_ItemCheck(sender As Object, e As ItemCheckEventArgs) Handles chkFrameType.ItemCheck
+        If e.NewValue <> CheckState.Checked Then Return
+        For i = 0 To chkFrameType.Items.Count - 1
+            If i <> e.Index Then chkFrameType.SetItemChecked(i, False)
+        Next
+        AnchorAnalysis.AnchorDesign.FrameRigidity = e.Index
+        pbxFrameRigidity.Image = imglFrameRigidity.Images(e.Index)
+        AnalysisIsDirty = True
     End Sub
 
     Public Enum Units

@@ -112,7 +112,7 @@ Public Class InputTests
             Assert.Equal(0.1, f.AnchorAnalysis.TDOFProperties.TimeStep)
             Enter(f.txtPeakNegPr, "5")
             Assert.Equal("", f.txtPeakNegPr.Text)
-            Assert.Equal(-5, f.AnchorAnalysis.TDOFProperties.Pressure.PeakNegativePressure)
+            Assert.Equal(-3, f.AnchorAnalysis.TDOFProperties.Pressure.PeakNegativePressure)
             Enter(f.txtTimeStep, "0.2")
             Assert.Equal(SystemColors.Window, f.txtTimeStep.BackColor)
             Assert.Equal(0.2, f.AnchorAnalysis.TDOFProperties.TimeStep)
