@@ -445,6 +445,16 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ShowPressure()
+        With AnchorAnalysis.TDOFProperties.Pressure
+            lblZ.Text = .ScaledDistance.ToString("n2")
+            lblPosPr.Text = .ReflectedPressure.ToString("n1")
+            lblPosIr.Text = .ReflectedImpulse.ToString("n1")
+            lblPostd.Text = .PositiveDuration.ToString("n1")
+            lblθ.Text = .WaveformParameter.ToString("n2")
+            lblNegPr.Text = .ReflectedNegativePressure.ToString("n1")
+            lblNegIr.Text = .ReflectedNegativeImpulse.ToString("n1")
+            lblNegtd.Text = .NegativeDuration.ToString("n1")
+        End With
         gphPressure.GraphPane.CurveList.Clear()
         plotData(gphPressure, AnchorAnalysis.TDOFProperties.Pressure.GetAppliedPressure(), "Pressure", 0, 1, True)
     End Sub
