@@ -92,9 +92,9 @@ Public Class frmAppliedPressure
     Public Function getPr() As Double(,)
 
         Dim r As Double(,) = New Double(2, 1) {}
-        ' The last grid row is the blank new-entry row, so it is left out. One blank row gives an
-        ' empty array.
-        ReDim r(grdAppliedPressure.Rows.Count - 2, 1)
+        ' The last grid row is the blank new-entry row, so it is left out. One blank row, or none
+        ' (Mono raises RowsRemoved while the designer adds the columns), gives an empty array.
+        ReDim r(Math.Max(grdAppliedPressure.Rows.Count - 2, -1), 1)
         For i = 0 To grdAppliedPressure.RowCount - 2
             r(i, 0) = grdAppliedPressure.Item(0, i).Value
             r(i, 1) = grdAppliedPressure.Item(1, i).Value
