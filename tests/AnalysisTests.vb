@@ -2,11 +2,8 @@
 Public Class AnalysisTests
 
     Friend Shared Function RunOn(type As String, edges As Integer, size As String, Optional setup As Action(Of frmMain) = Nothing) As frmMain
-        Dim f As New frmMain
-        f.Show()
-        f.cboWindowType.SelectedItem = type
-        f.cboEdgeType.SelectedIndex = edges
-        f.cboAspectRatio.SelectedItem = size
+        Dim f = MainWindowTests.OpenMain()
+        MainWindowTests.ChooseWindow(f, type, edges, size)
         If setup IsNot Nothing Then setup(f)
         f.tsbRunAnchorDesign.PerformClick()
         Return f
@@ -50,8 +47,7 @@ Public Class AnalysisTests
 
     <Fact>
     Public Sub WithNoWindowChosenTheRunDoesNotStart()
-        Using f As New frmMain
-            f.Show()
+        Using f = MainWindowTests.OpenMain()
             f.tsbRunAnchorDesign.PerformClick()
             Assert.Equal("Please select a window to begin.", f.tssStatus.Text)
             Assert.Empty(f.AnchorAnalysis.TDOF.TDOFResults(frmMain.Units.Metric))

@@ -3,8 +3,7 @@ Public Class BlastTests
 
     <Fact>
     Public Sub ScaledDistanceAndReflectedPressureMatchThePublishedCurves()
-        Using f As New frmMain
-            f.Show()
+        Using f = MainWindowTests.OpenMain()
             f.nvbMain.ActiveBand = f.navibandDynamicAnalysis
             f.cboPressureType.SelectedIndex = 1
             Assert.True(f.panelChargeWeightStandoff.Visible)

@@ -1,12 +1,6 @@
 ''' <summary>Substrate and blast-load inputs and their checks, through the main window.</summary>
 Public Class InputTests
 
-    Private Shared Function OpenMain() As frmMain
-        Dim f As New frmMain
-        f.Show()
-        Return f
-    End Function
-
     ''' <summary>Types a value into a box and leaves it, as a user does.</summary>
     Friend Shared Sub Enter(box As TextBox, text As String)
         box.Text = text
@@ -15,7 +9,7 @@ Public Class InputTests
 
     <Fact>
     Public Sub CustomSubstrateIsElasticPlasticAndUnloadsAtItsElasticStiffness()
-        Using f = OpenMain()
+        Using f = MainWindowTests.OpenMain()
             f.nvbMain.ActiveBand = f.navibandSubstrateProperties
             f.cboSubstrate.SelectedIndex = 3
             Assert.True(f.pnlCustomSubstrate.Visible)
@@ -42,10 +36,8 @@ Public Class InputTests
 
     <Fact>
     Public Sub PredefinedWallsGiveTextbookElasticCurves()
-        Using f = OpenMain()
-            f.cboWindowType.SelectedItem = "Laminated"
-            f.cboEdgeType.SelectedIndex = 0
-            f.cboAspectRatio.SelectedIndex = 0
+        Using f = MainWindowTests.OpenMain()
+            MainWindowTests.ChooseWindow(f, "Laminated", 0, "1200×900")
             f.nvbMain.ActiveBand = f.navibandSubstrateProperties
             f.cboSubstrate.SelectedIndex = 0
             Assert.True(f.pnlPredefinedSubstrate.Visible)
@@ -75,7 +67,7 @@ Public Class InputTests
 
     <Fact>
     Public Sub PressureImpulseInputGivesTriangularPhases()
-        Using f = OpenMain()
+        Using f = MainWindowTests.OpenMain()
             Enter(f.txtPeakPosPr, "100")
             Enter(f.txtPosIr, "500")
             Enter(f.txtPeakNegPr, "-10")
@@ -88,7 +80,7 @@ Public Class InputTests
 
     <Fact>
     Public Sub CustomHistoryComesFromTheGridRows()
-        Using f = OpenMain()
+        Using f = MainWindowTests.OpenMain()
             f.nvbMain.ActiveBand = f.navibandDynamicAnalysis
             f.cboPressureType.SelectedIndex = 2
             Assert.True(f.grdCustomPr.Visible)
@@ -105,7 +97,7 @@ Public Class InputTests
 
     <Fact>
     Public Sub BadEntriesAreClearedAndMarkedWithoutReachingTheModel()
-        Using f = OpenMain()
+        Using f = MainWindowTests.OpenMain()
             Enter(f.txtTimeStep, "abc")
             Assert.Equal("", f.txtTimeStep.Text)
             Assert.Equal(Color.Orange, f.txtTimeStep.BackColor)

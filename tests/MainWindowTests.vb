@@ -1,13 +1,13 @@
 ''' <summary>The main window as the program builds it: database, window choice, views, menus.</summary>
 Public Class MainWindowTests
 
-    Private Shared Function OpenMain() As frmMain
+    Friend Shared Function OpenMain() As frmMain
         Dim f As New frmMain
         f.Show()
         Return f
     End Function
 
-    Private Shared Sub ChooseWindow(f As frmMain, type As String, edges As Integer, size As String)
+    Friend Shared Sub ChooseWindow(f As frmMain, type As String, edges As Integer, size As String)
         f.cboWindowType.SelectedItem = type
         f.cboEdgeType.SelectedIndex = edges
         f.cboAspectRatio.SelectedItem = size
