@@ -598,6 +598,7 @@ Partial Public Class frmMain
         design.SideAnchors = New clsAnchorList(win.Height, design.NumLeftRightAnchors, design.FrameRigidity, shortSide)
         design.EndAnchors = New clsAnchorList(win.Width, design.NumTopBottomAnchors, design.FrameRigidity, shortSide)
         Dim cases = DesignCases()
+        Dim sidesAreLong = win.Height >= win.Width
         For c = 0 To 3
             Dim f = cases(c)
             If Not f.ConsiderInDesign Then Continue For
@@ -606,7 +607,6 @@ Partial Public Class frmMain
                 tension = AnchorAnalysis.TDOF.TwoWayTensionMembrane(win.AspectRatio, f.WindowDisplacement / 1000, f.WindowResistance, Math.Abs(f.VbLongEdgeShear / f.VaShortEdgeShear))
             End If
             ' The tension reaches only the edges that the film/laminate is attached to (Window.Edges).
-            Dim sidesAreLong = win.Height >= win.Width
             design.SideAnchors.DesignAnchors(c, If(sidesAreLong, f.VbLongEdgeShear, f.VaShortEdgeShear), If(win.Edges <= 1, tension, 0), design, FrameKr(design.FrameRigidity))
             design.EndAnchors.DesignAnchors(c, If(sidesAreLong, f.VaShortEdgeShear, f.VbLongEdgeShear), If(win.Edges = 0 Or win.Edges = 2, tension, 0), design, FrameKr(design.FrameRigidity))
         Next
