@@ -221,11 +221,13 @@ Partial Public Class frmMain
             {tsbPressure, gphPressure}, {tsbWindowResistance, gphWindowResistanceCurve}, {tsbSubstrateResistance, gphSubstrateResistance},
             {tsbWindowHysteresis, gphWindowHysteresis}, {tsbSubstrateHysteresis, gphSubstrateHysteresis},
             {tsbDisplacementTimeHistories, gphDisplacementTimeHistories}, {tsbDynamicReactions, gphDynamicReactions}}
+        views(sender).Visible = True
         views(sender).BringToFront()
     End Sub
 
     Private Sub tsbNewAnalysis_Click(sender As Object, e As EventArgs) Handles tsbNewAnalysis.Click
         AnchorAnalysis = New clsAnchorAnalysis(Units.Metric)
+        pnlAnchorPopup.Visible = False
         InitializeGraphs()
         BindAnalysis()
         cboWindowType.SelectedIndex = -1
@@ -258,12 +260,21 @@ Partial Public Class frmMain
             target = IO.Path.Combine(IO.Path.GetDirectoryName(DatabasePath), target)
         End If
         Try
-            Process.Start(target)
+            StartDefaultProgram(target)
             Return True
         Catch ex As Exception
             tssStatus.Text = "Could not open " & target & ": " & ex.Message
             Return False
         End Try
+    End Function
+
+    ''' <summary>
+    ''' Starts the system's default program on a file or address: through the shell on Windows,
+    ''' elsewhere as xdg-open with the target as its one argument.
+    ''' </summary>
+    Private Shared Function StartDefaultProgram(target As String) As Process
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then Return Process.Start(target)
+        Return Process.Start(New ProcessStartInfo("xdg-open", """" & target & """") With {.UseShellExecute = False})
     End Function
 
     Private Sub Help_Click(sender As Object, e As EventArgs) Handles ViewHelpToolStripMenuItem.Click, tsbHelp.Click
@@ -298,7 +309,7 @@ Partial Public Class frmMain
     ''' <summary>Opens the database with the system's default program and, once that closes, reads it again.</summary>
     Private Sub ModifyDatabase_Click(sender As Object, e As EventArgs) Handles btnModifyDatabase.Click, ModifyTheDatabaseToolStripMenuItem.Click
         Try
-            Dim editor = Process.Start(DatabasePath)
+            Dim editor = StartDefaultProgram(DatabasePath)
             If editor IsNot Nothing Then editor.WaitForExit()
         Catch ex As Exception
             tssStatus.Text = "Could not open " & DatabasePath & ": " & ex.Message
@@ -397,6 +408,7 @@ Partial Public Class frmMain
     Private Sub ShowSubstrate()
         Dim substrate = AnchorAnalysis.SubstrateProperties
         prgSubstrateProperties.SelectedObject = substrate
+        prgSubstrateProperties.Refresh()
         gphSubstrateResistance.GraphPane.CurveList.Clear()
         plotResistanceCurve(gphSubstrateResistance, substrate.ResistanceCurve().GetRd_kLM, "Substrate", "Resistance", "kLM")
     End Sub
@@ -430,9 +442,12 @@ Partial Public Class frmMain
     ''' <summary>Edits the substrate's curve (δ mm, R kN, kLM); OK makes the edited curve the substrate's.</summary>
     Private Sub gphSubstrateResistance_DoubleClick(sender As Object, e As EventArgs) Handles gphSubstrateResistance.DoubleClick
         Using dlg As New frmSubtrateRd
-            For Each p In AnchorAnalysis.SubstrateProperties.ResistanceCurve().GetRd_kLM
+            Dim curve = AnchorAnalysis.SubstrateProperties.ResistanceCurve().GetRd_kLM
+            For Each p In curve
                 dlg.grdRdkLM.Rows.Add(p.δ, p.R, p.kLM)
             Next
+            initializeGraph(dlg.gphRd, "Displacement, δ (mm)", "Resistance, R (kN)", "Substrate Resistance", "Load-mass factor, kLM")
+            plotResistanceCurve(dlg.gphRd, curve, "Substrate", "Resistance", "kLM")
             If dlg.ShowDialog(Me) <> DialogResult.OK Then Return
             Dim edited As New List(Of clsResistanceCurve.ResistancePoint)
             For Each row As DataGridViewRow In dlg.grdRdkLM.Rows
@@ -528,6 +543,7 @@ Partial Public Class frmMain
             Return
         End If
         Cursor = Cursors.WaitCursor
+        pnlAnchorPopup.Visible = False
         SetAnalysisProperties(win)
         Dim watch = Stopwatch.StartNew()
         AnchorAnalysis.TDOF.TDOF_Analysis(AnchorAnalysis.TDOFProperties, win, DRC)

@@ -172,7 +172,7 @@ Module modTools
         Dim bolIsError As Boolean = False
 
         'Check clipboard data is numeric and split by row and column after copy/paste operation
-        Dim rowSplitter = New String() {vbCr & vbLf, vbTab}
+        Dim rowSplitter = New String() {vbCr & vbLf, vbLf, vbTab}
         ' This first pass checks every non-empty cell for a number before the grid is cleared. If
         ' any cell fails, the grid keeps its old contents. Blank cells are dropped by
         ' RemoveEmptyEntries, so they pass this check.
@@ -242,9 +242,9 @@ Module modTools
 
             Next
 
-            ' This removes the second-to-last row. It relies on the row count at this point, so
-            ' changing how rows are added above changes which row goes.
-            dgv.Rows.RemoveAt(dgv.Rows.Count - 2)
+            ' A line end after the last line adds a blank row, second to last above the new-row
+            ' placeholder; it is removed. Without that line end the last row holds data and stays.
+            If r(r.Length - 1).Trim = "" Then dgv.Rows.RemoveAt(dgv.Rows.Count - 2)
 
 
             If bolIsError = True Then

@@ -96,6 +96,21 @@ Public Class AnalysisTests
     End Sub
 
     <Fact>
+    Public Sub ANewRunOrNewAnalysisHidesTheAnchorPopup()
+        Using f = RunOn("Laminated", 0, "1200×900")
+            f.nvbMain.ActiveBand = f.navibandAnchorAnalysis
+            Dim mark = f.gphAnchorDesign.GraphPane.CurveList("Side anchor 1").Tag
+            f.ShowAnchorPopup(DirectCast(mark, Tuple(Of String, clsAnchorList, clsIndividualAnchor)))
+            Assert.True(f.pnlAnchorPopup.Visible)
+            f.tsbRunAnchorDesign.PerformClick()
+            Assert.False(f.pnlAnchorPopup.Visible)
+            f.ShowAnchorPopup(DirectCast(mark, Tuple(Of String, clsAnchorList, clsIndividualAnchor)))
+            f.tsbNewAnalysis.PerformClick()
+            Assert.False(f.pnlAnchorPopup.Visible)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FrameTypesDistributeTheEdgeForceLinearTrapezoidalOrSinusoidal()
         Dim rigid As New clsAnchorList(1200, 3, 0, 900)
         Assert.Equal(100 / 3, rigid(1).PercentTotalForce, 6)

@@ -96,6 +96,22 @@ Public Class InputTests
     End Sub
 
     <Fact>
+    Public Sub RowsWithLinuxLineEndsPasteIntoTheCustomHistory()
+        Using f = MainWindowTests.OpenMain()
+            f.nvbMain.ActiveBand = f.navibandDynamicAnalysis
+            f.cboPressureType.SelectedIndex = 2
+            Clipboard.SetText("0" & vbTab & "0" & vbLf & "2" & vbTab & "60" & vbLf & "10" & vbTab & "30" & vbLf & "20" & vbTab & "0")
+            ' A refused paste shows a message box; a timer closes it, so the test fails instead of waiting.
+            Using closer As New Timer With {.Interval = 500, .Enabled = True}
+                AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(x) x IsNot f).ToList().ForEach(Sub(x) x.Close())
+                f.PasteToolStripMenuItem.PerformClick()
+            End Using
+            Assert.Equal(New Double(,) {{0, 0}, {2, 60}, {10, 30}, {20, 0}}, f.AnchorAnalysis.TDOFProperties.Pressure.GetAppliedPressure())
+            Assert.Equal(4, f.gphPressure.GraphPane.CurveList("Pressure").Points.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BadEntriesAreClearedAndMarkedWithoutReachingTheModel()
         Using f = MainWindowTests.OpenMain()
             Enter(f.txtTimeStep, "abc")

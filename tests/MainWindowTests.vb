@@ -56,7 +56,11 @@ Public Class MainWindowTests
             f.tsbPressure.PerformClick()
             Assert.Equal(0, f.SplitContainer3.Panel2.Controls.GetChildIndex(f.gphPressure))
             f.tsbDynamicReactions.PerformClick()
+            Assert.True(f.gphDynamicReactions.Visible)
             Assert.Equal(0, f.SplitContainer3.Panel1.Controls.GetChildIndex(f.gphDynamicReactions))
+            f.tsbDisplacementTimeHistories.PerformClick()
+            Assert.True(f.gphDisplacementTimeHistories.Visible)
+            Assert.Equal(0, f.SplitContainer3.Panel1.Controls.GetChildIndex(f.gphDisplacementTimeHistories))
         End Using
     End Sub
 
