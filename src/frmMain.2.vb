@@ -221,7 +221,6 @@ Partial Public Class frmMain
             {tsbPressure, gphPressure}, {tsbWindowResistance, gphWindowResistanceCurve}, {tsbSubstrateResistance, gphSubstrateResistance},
             {tsbWindowHysteresis, gphWindowHysteresis}, {tsbSubstrateHysteresis, gphSubstrateHysteresis},
             {tsbDisplacementTimeHistories, gphDisplacementTimeHistories}, {tsbDynamicReactions, gphDynamicReactions}}
-        views(sender).Visible = True
         views(sender).BringToFront()
     End Sub
 

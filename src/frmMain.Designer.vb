@@ -2058,8 +2058,8 @@ Partial Class frmMain
         '
         'SplitContainer3.Panel1
         '
-        Me.SplitContainer3.Panel1.Controls.Add(Me.gphDynamicReactions)
         Me.SplitContainer3.Panel1.Controls.Add(Me.gphDisplacementTimeHistories)
+        Me.SplitContainer3.Panel1.Controls.Add(Me.gphDynamicReactions)
         Me.SplitContainer3.Panel1.Controls.Add(Me.ToolStrip3)
         '
         'SplitContainer3.Panel2
@@ -2091,7 +2091,6 @@ Partial Class frmMain
         Me.gphDynamicReactions.Size = New System.Drawing.Size(386, 315)
         Me.gphDynamicReactions.TabIndex = 46
         Me.gphDynamicReactions.UseExtendedPrintDialog = True
-        Me.gphDynamicReactions.Visible = False
         '
         'gphDisplacementTimeHistories
         '

@@ -55,12 +55,13 @@ Public Class MainWindowTests
             Assert.Equal(0, f.SplitContainer3.Panel2.Controls.GetChildIndex(f.gphSubstrateResistance))
             f.tsbPressure.PerformClick()
             Assert.Equal(0, f.SplitContainer3.Panel2.Controls.GetChildIndex(f.gphPressure))
-            f.tsbDynamicReactions.PerformClick()
-            Assert.True(f.gphDynamicReactions.Visible)
-            Assert.Equal(0, f.SplitContainer3.Panel1.Controls.GetChildIndex(f.gphDynamicReactions))
-            f.tsbDisplacementTimeHistories.PerformClick()
-            Assert.True(f.gphDisplacementTimeHistories.Visible)
-            Assert.Equal(0, f.SplitContainer3.Panel1.Controls.GetChildIndex(f.gphDisplacementTimeHistories))
+            ' Shown where the user sees it: visible, in front, and on screen over its panel.
+            For Each view In {(f.tsbDynamicReactions, f.gphDynamicReactions), (f.tsbDisplacementTimeHistories, f.gphDisplacementTimeHistories)}
+                view.Item1.PerformClick()
+                Assert.True(view.Item2.Visible)
+                Assert.Equal(0, f.SplitContainer3.Panel1.Controls.GetChildIndex(view.Item2))
+                Assert.Equal(f.SplitContainer3.Panel1.PointToScreen(Point.Empty), view.Item2.PointToScreen(Point.Empty))
+            Next
         End Using
     End Sub
 
