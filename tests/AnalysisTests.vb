@@ -99,12 +99,12 @@ Public Class AnalysisTests
     Public Sub ANewRunOrNewAnalysisHidesTheAnchorPopup()
         Using f = RunOn("Laminated", 0, "1200×900")
             f.nvbMain.ActiveBand = f.navibandAnchorAnalysis
-            Dim mark = f.gphAnchorDesign.GraphPane.CurveList("Side anchor 1").Tag
-            f.ShowAnchorPopup(DirectCast(mark, Tuple(Of String, clsAnchorList, clsIndividualAnchor)))
+            Dim mark = DirectCast(f.gphAnchorDesign.GraphPane.CurveList("Side anchor 1").Tag, Tuple(Of String, clsAnchorList, clsIndividualAnchor))
+            f.ShowAnchorPopup(mark)
             Assert.True(f.pnlAnchorPopup.Visible)
             f.tsbRunAnchorDesign.PerformClick()
             Assert.False(f.pnlAnchorPopup.Visible)
-            f.ShowAnchorPopup(DirectCast(mark, Tuple(Of String, clsAnchorList, clsIndividualAnchor)))
+            f.ShowAnchorPopup(mark)
             f.tsbNewAnalysis.PerformClick()
             Assert.False(f.pnlAnchorPopup.Visible)
         End Using
