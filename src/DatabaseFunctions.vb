@@ -23,19 +23,19 @@ Friend Module DatabaseFunctions
                 win.ID = xn.Attributes.GetNamedItem("ID").Value
                 win.Type = xn.Attributes.GetNamedItem("type").Value
                 win.Name = xn.Attributes.GetNamedItem("name").Value
-                ' CDbl converts using the current culture, so the decimal separator in the file
-                ' must match the machine's locale.
-                win.Height = CDbl(xn.Attributes.GetNamedItem("height").Value)
-                win.Width = CDbl(xn.Attributes.GetNamedItem("width").Value)
+                ' XmlConvert reads the file's numbers with a dot decimal, whatever the machine's
+                ' locale.
+                win.Height = XmlConvert.ToDouble(xn.Attributes.GetNamedItem("height").Value)
+                win.Width = XmlConvert.ToDouble(xn.Attributes.GetNamedItem("width").Value)
                 win.Description = xn.Attributes.GetNamedItem("desc").Value
                 win.Edges = CInt(xn.Attributes.GetNamedItem("edges").Value)
-                win.PaneThickness = CDbl(xn.Attributes.GetNamedItem("panethickness").Value)
-                win.PreBreakMass = CDbl(xn.Attributes.GetNamedItem("premass").Value)
-                win.PostBreakMass = CDbl(xn.Attributes.GetNamedItem("postmass").Value)
-                win.Damping = CDbl(xn.Attributes.GetNamedItem("damping").Value)
-                win.Stiffness = CDbl(xn.Attributes.GetNamedItem("stiffness").Value)
-                win.Area = CDbl(xn.Attributes.GetNamedItem("area").Value)
-                win.GlassBreak = CDbl(xn.Attributes.GetNamedItem("glassbreak").Value)
+                win.PaneThickness = XmlConvert.ToDouble(xn.Attributes.GetNamedItem("panethickness").Value)
+                win.PreBreakMass = XmlConvert.ToDouble(xn.Attributes.GetNamedItem("premass").Value)
+                win.PostBreakMass = XmlConvert.ToDouble(xn.Attributes.GetNamedItem("postmass").Value)
+                win.Damping = XmlConvert.ToDouble(xn.Attributes.GetNamedItem("damping").Value)
+                win.Stiffness = XmlConvert.ToDouble(xn.Attributes.GetNamedItem("stiffness").Value)
+                win.Area = XmlConvert.ToDouble(xn.Attributes.GetNamedItem("area").Value)
+                win.GlassBreak = XmlConvert.ToDouble(xn.Attributes.GetNamedItem("glassbreak").Value)
 
                 Dim ResistanceTemp As New ResistanceFunction
                 ' Only the children of the window's first child node are read as curve points, in
@@ -44,8 +44,8 @@ Friend Module DatabaseFunctions
 
                     Dim RTemp As New ResistancePoint
 
-                    RTemp.Displacement = CDbl(node.Attributes.GetNamedItem("d").Value.ToString)
-                    RTemp.Resistance = CDbl(node.Attributes.GetNamedItem("r").Value.ToString)
+                    RTemp.Displacement = XmlConvert.ToDouble(node.Attributes.GetNamedItem("d").Value.ToString)
+                    RTemp.Resistance = XmlConvert.ToDouble(node.Attributes.GetNamedItem("r").Value.ToString)
                     ResistanceTemp.Add(RTemp)
 
                 Next

@@ -27,6 +27,14 @@ Public Class MainWindowTests
             f.cboWindowType.SelectedItem = "Film-retrofitted monolithic"
             f.cboEdgeType.SelectedIndex = 0
             Assert.Equal({"1200×900", "1500×1200"}, f.cboAspectRatio.Items.Cast(Of String)())
+            ' A locale with a decimal comma still reads the file's dot decimals.
+            Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Try
+                Assert.Equal(16.2, DatabaseFunctions.LoadXML(f.DatabasePath)(0).PreBreakMass)
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = culture
+            End Try
         End Using
     End Sub
 
