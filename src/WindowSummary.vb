@@ -137,9 +137,9 @@ Public Class WindowSummary
                 ' Divided by 10^6, so a stored 1,000,000 shows as "1.0 kN/mm".
                 Return (WindowStiffness / 1000 / 1000).ToString("n1") & " kN/mm"
             Else
-                ' 0.224808943 is pounds-force per newton. The same stored 1,000,000 gives 1e6 ×
-                ' 0.224808943 / 0.00155000477 / 10^6, about "145.0 kips/in".
-                Return (WindowStiffness * 0.224808943 / 0.0015500047740099998 / 1000 / 1000).ToString("n1") & " kips/in"
+                ' 0.224808943 is pounds-force per newton and 0.0254 metres per inch. The same stored
+                ' 1,000,000 N/m gives 1e6 × 0.224808943 × 0.0254 / 1000, about "5.7 kips/in".
+                Return (WindowStiffness * 0.224808943 * 0.0254 / 1000).ToString("n1") & " kips/in"
             End If
         End Get
     End Property

@@ -14,20 +14,21 @@ Public Class clsAnchorAnalysis
     Protected _TDOFProperties As clsTDOFProperties
     Protected _SubstrateProperties As clsSubstrate = New clsSubstrate
     ''' <summary>
-    ''' Field initializers run before the constructor body, so this sees _SoftwareUnits as Metric.
-    ''' The units passed to New do not reach it.
+    ''' Field initializers run before the constructor body, so this sees _SoftwareUnits as Metric;
+    ''' New replaces it with results in the units passed to it.
     ''' </summary>
     Protected _AnalysisResults As AnalysisResults = New AnalysisResults(_SoftwareUnits)
     Protected _WindowSummary As WindowSummary
     Protected _AnchorDesign As AnchorDesign = New AnchorDesign
     ''' <summary>
-    ''' Replaces the field-initialized AnchorDesign with a fresh one. SubstrateProperties and
-    ''' AnalysisResults keep their initializer instances.
+    ''' Replaces the field-initialized AnchorDesign and AnalysisResults with fresh ones.
+    ''' SubstrateProperties keeps its initializer instance.
     ''' </summary>
     Public Sub New(ByVal units As frmMain.Units)
         Dim newTDOF As New clsTDOF
         Me.TDOF = newTDOF
         Me.SoftwareUnits = units
+        Me._AnalysisResults = New AnalysisResults(units)
         Dim newGeneralInformation As New clsGeneralInformation
         Me.GeneralInformation = newGeneralInformation
         Dim newTDOFProperties As New clsTDOFProperties

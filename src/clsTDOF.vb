@@ -109,7 +109,7 @@ Public Class clsTDOF
             arrData(1) = _results(j)(4) * 1000           'Displacement window 1
             arrData(2) = _results(j)(7) * 1000           'Displacement window 2
             arrData(3) = _results(j)(10) * 1000          'Delta2 - Delta1
-            arrData(4) = _results(j)(3) / 1000           'Pressure
+            arrData(4) = _results(j)(1) / 1000           'Pressure
             arrData(5) = _results(j)(11) / 1000          'Resistance
             arrData(6) = _results(j)(12) * 0.001         'VaShortEdgeforce
             arrData(7) = _results(j)(13) * 0.001         'VaLongEdgeforce

@@ -33,9 +33,7 @@ Public Class frmAnchorList
         sCopiedData = sCopiedData & vbCrLf
 
         For Me_index = 0 To Me.lstvMain.Items.Count - 1
-            ' Every header is copied, but each row holds only position and R. The Area_i column is
-            ' left out.
-            sCopiedData = sCopiedData & Me.lstvMain.Items(Me_index).Text.ToString() & vbTab & Me.lstvMain.Items(Me_index).SubItems(1).Text.ToString() & vbCrLf
+            sCopiedData = sCopiedData & Me.lstvMain.Items(Me_index).Text.ToString() & vbTab & Me.lstvMain.Items(Me_index).SubItems(1).Text.ToString() & vbTab & Me.lstvMain.Items(Me_index).SubItems(2).Text.ToString() & vbCrLf
 
         Next Me_index
         Clipboard.SetText(sCopiedData)

@@ -91,6 +91,9 @@ Public Class AnalysisTests
             Dim list = f.OwnedForms.OfType(Of frmAnchorList).Single()
             Assert.Equal(41, list.lstvMain.Items.Count)
             Assert.Equal(3, list.lstvAnchor.Items.Count)
+            list.Button1.PerformClick()
+            Dim row = list.lstvMain.Items(1)
+            Assert.Equal(row.Text & vbTab & row.SubItems(1).Text & vbTab & row.SubItems(2).Text, Clipboard.GetText().Split({vbCrLf}, StringSplitOptions.None)(2))
             list.Close()
         End Using
     End Sub
