@@ -366,18 +366,21 @@ Module PlottingTools
             Dim Curve As CurveItem
             Dim PointX As Double
             Dim PointY As Double
+            Dim PointX2 As Double
+            Dim PointY1 As Double
+            Dim PointY2 As Double
 
-            ' Convert screen coordinates to graph coordinates
-            GraphPane.ReverseTransform(PointLocation, PointX, PointY)
+            ' Convert screen coordinates to graph coordinates, on both Y axes
+            GraphPane.ReverseTransform(PointLocation, PointX, PointX2, PointY1, PointY2)
 
             ' Normalize the axis range to "1" to simplify the processing
             Dim XScale As Double = GraphPane.XAxis.Scale.Max - GraphPane.XAxis.Scale.Min
             ' Every coordinate is divided by its axis span so X and Y distances are comparable.
-            ' The primary Y span is used for every curve, including curves plotted on Y2. Example:
+            ' A curve plotted on Y2 is measured in Y2 units with the Y2 span. Example:
             ' X span 100, Y span 50, segment (0,0)-(10,10) becomes (0,0)-(0.1,0.2) with slope 2
             ' and intercept 0; a click at (10,0) becomes (0.1,0), giving |2·0.1 − 0 + 0| / √5 ≈
             ' 0.089.
-            Dim YScale As Double = GraphPane.YAxis.Scale.Max - GraphPane.YAxis.Scale.Min
+            Dim YScale As Double
 
             ' Loop over each curve
             For IndexCurve As Integer = 0 To GraphPane.CurveList.Count - 1
@@ -385,6 +388,8 @@ Module PlottingTools
                 ' Hidden curves are ignored. Curves with fewer than two points have no segments
                 ' and are never chosen.
                 If Curve.IsVisible Then
+                    PointY = If(Curve.IsY2Axis, PointY2, PointY1)
+                    YScale = If(Curve.IsY2Axis, GraphPane.Y2Axis.Scale.Max - GraphPane.Y2Axis.Scale.Min, GraphPane.YAxis.Scale.Max - GraphPane.YAxis.Scale.Min)
 
                     ' Loop over each line segment that makes up the curve
                     For Index As Integer = 0 To Curve.NPts - 2

@@ -96,6 +96,15 @@ Public Class AnalysisTests
             Assert.Equal(row.Text & vbTab & row.SubItems(1).Text & vbTab & row.SubItems(2).Text, Clipboard.GetText().Split({vbCrLf}, StringSplitOptions.None)(2))
             list.Close()
         End Using
+        ' A click on a curve plotted on Y2 is measured in that axis's units.
+        Using g As New ZedGraph.ZedGraphControl With {.Size = New Size(400, 300)}
+            plotResistanceCurve(g, StartTests.Curve(0, 0, 0.8, 10, 1000, 0.6, 30, 1500, 0.5), "", "R", "kLM")
+            Dim kLM = g.GraphPane.CurveList("kLM")
+            Dim q = g.GraphPane.GeneralTransform(kLM.Points(0).X, kLM.Points(0).Y, ZedGraph.CoordType.AxisXY2Scale)
+            Dim nearest As ZedGraph.CurveItem = Nothing
+            Assert.True(FindNearestCurve(g.GraphPane, Point.Round(q), nearest, 0))
+            Assert.Same(kLM, nearest)
+        End Using
     End Sub
 
     <Fact>

@@ -1,7 +1,7 @@
 ''' <summary>The program's start: its table lookups, the shipped coefficients, the main window and the tester.</summary>
 Public Class StartTests
 
-    Private Shared Function Curve(ParamArray dRk As Double()) As List(Of clsResistanceCurve.ResistancePoint)
+    Friend Shared Function Curve(ParamArray dRk As Double()) As List(Of clsResistanceCurve.ResistancePoint)
         Dim points As New List(Of clsResistanceCurve.ResistancePoint)
         For i = 0 To dRk.Length - 1 Step 3
             points.Add(New clsResistanceCurve.ResistancePoint With {.δ = dRk(i), .R = dRk(i + 1), .kLM = dRk(i + 2)})
