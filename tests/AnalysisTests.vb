@@ -33,6 +33,9 @@ Public Class AnalysisTests
             InputTests.Enter(f.txtPosIr, "120")
             f.tsbRunAnchorDesign.PerformClick()
             Assert.True(f.AnchorAnalysis.AnalysisResults.MaxPostBreakDisplacement(frmMain.Units.Metric) > first)
+            ' The post-break rebound search counts its first row (rows 1 and 2 are searched).
+            Dim rows = {0.0, -3.0, -1.0}.Select(Function(v) Enumerable.Repeat(v, 16).ToArray()).ToList()
+            Assert.Equal(1, f.AnchorAnalysis.TDOF.FindRowOfMinShearWithinRange(rows, 1, 3))
         End Using
     End Sub
 

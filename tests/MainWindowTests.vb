@@ -89,6 +89,12 @@ Public Class MainWindowTests
             Assert.Equal(0, f.gphWindowResistanceCurve.GraphPane.CurveList.Count)
             f.txtProjectName.Text = "New project"
             Assert.Equal("New project", f.AnchorAnalysis.GeneralInformation.ProjectName)
+            ' Bound views hear each change under the property's own name.
+            Dim names As New List(Of String)
+            AddHandler f.AnchorAnalysis.AnchorDesign.PropertyChanged, Sub(s, e) names.Add(e.PropertyName)
+            f.AnchorAnalysis.AnchorDesign.xV = 50
+            f.AnchorAnalysis.AnchorDesign.AnchorDiameter = 12
+            Assert.Equal({"xV", "AnchorDiameter"}, names)
         End Using
     End Sub
 
