@@ -70,6 +70,9 @@ Public Class WindowDatabase
             ' Errors are shown, not raised, so callers get no signal that loading failed.
             MsgBox(ex.ToString)
         Finally
+            ' Disposing closes a connection left open by a failed query, so the workbook is not
+            ' kept locked.
+            MyConn.Dispose()
             MyConn = Nothing
             MyDataAdapter = Nothing
             MyCommand = Nothing
@@ -91,14 +94,23 @@ Public Class WindowDatabase
                 Dim sheetData As DocumentFormat.OpenXml.Spreadsheet.SheetData = workSheet.GetFirstChild(Of DocumentFormat.OpenXml.Spreadsheet.SheetData)()
                 Dim rows As IEnumerable(Of DocumentFormat.OpenXml.Spreadsheet.Row) = sheetData.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Row)()
                 For Each cell As DocumentFormat.OpenXml.Spreadsheet.Cell In rows.ElementAt(0)
+                    ' A blank header cell, which the file does not store, gets an unnamed column.
+                    Do While dt.Columns.Count < ColumnIndex(cell, dt.Columns.Count)
+                        dt.Columns.Add()
+                    Loop
                     dt.Columns.Add(GetCellValue(document, cell))
                 Next
                 For Each row As DocumentFormat.OpenXml.Spreadsheet.Row In rows
                     Dim tempRow As DataRow = dt.NewRow()
-                    ' Values are placed by their position among the cells the row stores, not by
-                    ' cell reference.
+                    ' Values are placed by the column of their cell reference, so the blank cells
+                    ' that the file does not store shift nothing.
                     For i As Integer = 0 To row.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Cell)().Count - 1
-                        tempRow(i) = GetCellValue(document, row.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Cell)().ElementAt(i))
+                        Dim cell = row.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Cell)().ElementAt(i)
+                        Dim column = ColumnIndex(cell, i)
+                        Do While dt.Columns.Count <= column
+                            dt.Columns.Add()
+                        Loop
+                        tempRow(column) = GetCellValue(document, cell)
                     Next
                     dt.Rows.Add(tempRow)
                 Next
@@ -109,6 +121,14 @@ Public Class WindowDatabase
         Catch ex As Exception
             Throw ex
         End Try
+    End Function
+    ''' <summary>
+    ''' Zero-based column of a cell from the letters of its reference, so "C7" gives 2; a cell
+    ''' stored without a reference keeps the given position.
+    ''' </summary>
+    Private Shared Function ColumnIndex(cell As DocumentFormat.OpenXml.Spreadsheet.Cell, position As Integer) As Integer
+        If cell.CellReference Is Nothing Then Return position
+        Return cell.CellReference.Value.TakeWhile(AddressOf Char.IsLetter).Aggregate(0, Function(n, c) n * 26 + Asc(Char.ToUpper(c)) - 64) - 1
     End Function
     ''' <summary>
     ''' Returns an empty string when the cell has no value or the lookup fails, so callers cannot

@@ -66,14 +66,14 @@ Public Class frmAppliedPressure
     End Sub
 
     Private Sub grdAppliedPressure_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles grdAppliedPressure.CellValidating
-        Dim newInteger As Integer
+        Dim newValue As Double
 
         grdAppliedPressure.Rows(e.RowIndex).ErrorText = ""
         ' Skipping the blank new-entry row lets the user leave it without being forced to type a
         ' number.
         If grdAppliedPressure.Rows(e.RowIndex).IsNewRow Then Return
 
-        If Not Double.TryParse(e.FormattedValue.ToString(), newInteger) Then
+        If Not Double.TryParse(e.FormattedValue.ToString(), newValue) Then
             e.Cancel = True
             grdAppliedPressure.Rows(e.RowIndex).ErrorText = "Please enter a number."
         End If

@@ -38,8 +38,11 @@ Public Class pdfPage
         ' so cell padding supplies the side margins.
         PdfTable.TotalWidth = doc.PageSize.Width
 
-        ' The logo is reloaded on every page. Transparent pixels are filled with white.
-        Dim logo As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(My.Resources.Resources.MiviRaLogo, iTextSharp.text.BaseColor.WHITE)
+        ' The logo is reloaded on every page, and its bitmap released once copied. Transparent
+        ' pixels are filled with white.
+        Dim logoBitmap = My.Resources.Resources.MiviRaLogo
+        Dim logo As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(logoBitmap, iTextSharp.text.BaseColor.WHITE)
+        logoBitmap.Dispose()
 
         ' The logo is drawn at a quarter of its native size.
         logo.ScalePercent(25)
