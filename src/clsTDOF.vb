@@ -394,9 +394,8 @@ Public Class clsTDOF
         ' Reset results
         ClearResults()
 
-        Dim VariableTime As New List(Of Double)
+        Dim VelocityPeaks As New List(Of Double)
         Dim First_threshold As Integer = 10
-        Dim threshold As Double = 0.001
 
         ' This version has no dynamic damping.
 
@@ -406,18 +405,17 @@ Public Class clsTDOF
         ' Note that TDOF analysis here differs from the guide in that the known loading (change in pressure, (change in load)) is taken at the beginning of the time step
         ' rather than at the end. Also, the position history is recorded for time 0
 
-        Dim MaxR1 As Integer = Properties.Resistance2.Rd_kLM.Count
         ' The first and last points of Rd_kLM are taken as the rebound and inbound blowout limits,
         ' scaled by 1000 to match X(10) * 1000 below, so the list must be non-empty and ordered by
         ' δ.
-        Dim MaxR As Double = Properties.Resistance2.Rd_kLM(MaxR1 - 1).δ * 1000    ' This limit controls glass blowout.
-        Dim NegativeMaxR As Double = Properties.Resistance2.Rd_kLM(0).δ * 1000
+        Dim InboundBlowoutLimit As Double = Properties.Resistance2.Rd_kLM(Properties.Resistance2.Rd_kLM.Count - 1).δ * 1000
+        Dim ReboundBlowoutLimit As Double = Properties.Resistance2.Rd_kLM(0).δ * 1000
 
         'get pressure history 
         Dim pressureHistory(,) As Double
-        Dim PreGetPressure As Double = Properties.Pressure.GetAppliedPressure.GetUpperBound(0)
-        ReDim pressureHistory(PreGetPressure, 1)
-        For j As Double = 0 To PreGetPressure
+        Dim LastPressureRow As Integer = Properties.Pressure.GetAppliedPressure.GetUpperBound(0)
+        ReDim pressureHistory(LastPressureRow, 1)
+        For j As Integer = 0 To LastPressureRow
             ' Column 0 is divided by 1000 like TimeStep and MaxTime, so it is compared with X(0)
             ' on the same scale.
             pressureHistory(j, 0) = Properties.Pressure.GetAppliedPressure(j, 0) / 1000
@@ -429,10 +427,7 @@ Public Class clsTDOF
         Dim r As Integer = 0    ' Counts the number of time steps (counts rows)
         Dim GlassDisplacement As Double = 0 'Glass Displacement(Delta_Glass), this variable is different from previous __ results(j)(10)__
         Dim SI_AR As Double = DRC.GetNearestAR(win.AspectRatio)
-        Dim tmpR21, tmpR24 As Double 'temp resistance
-
-        Dim dDe_dt As Double = 0.0
-        Dim PeakCheck1 As Double = 0.0
+        Dim R1, R2 As Double 'resistances of lite 1 and lite 2
 
         ' Slot 16 holds the lite 1 substrate resistance, beyond the 0 to 15 layout listed at
         ' TDOFResults.
@@ -449,29 +444,29 @@ Public Class clsTDOF
         ' loads and accelerations can be nonzero.
         X(0) = 0.0
         ' The last argument is the row count, one more than the upper bound.
-        X(1) = Functions.Linterp_Standard_Binary_Search(pressureHistory, 0, 1, 0, PreGetPressure + 1)
+        X(1) = Functions.Linterp_Standard_Binary_Search(pressureHistory, 0, 1, 0, LastPressureRow + 1)
         X(2) = X(1) * Properties.Area1
         X(3) = X(1) * Properties.Area2
-        X(4) = dDe_dt
-        X(5) = PeakCheck1
-        X(7) = dDe_dt
-        X(8) = PeakCheck1
+        X(4) = 0.0
+        X(5) = 0.0
+        X(7) = 0.0
+        X(8) = 0.0
         X(10) = X(7) - X(4)
-        tmpR24 = Properties.Resistance2.GetGlassResistance(X(10), False)    ' response of lite 2 is governed by window's resistance. 
-        tmpR21 = Properties.Resistance1.GetSubstrateResistance(X(4), False) ' response of lite 1 consist of window's and substrate resistance      
+        R2 = Properties.Resistance2.GetGlassResistance(X(10), False)    ' response of lite 2 is governed by window's resistance. 
+        R1 = Properties.Resistance1.GetSubstrateResistance(X(4), False) ' response of lite 1 consist of window's and substrate resistance      
         m1kLM = Properties.Mass1 * Properties.Resistance1.getkLM(X(4))      ' response of lite 1 cannot be calculated from window's reisstance 
 
         'Once m1kLM is computed, use its input on ΣF = m*a to compute acceleration of lite 1
-        X(6) = (X(2) - (Properties.Damping1 * X(5)) + (Properties.Damping2 * (X(8) - X(5))) - tmpR21 + tmpR24) / m1kLM
+        X(6) = (X(2) - (Properties.Damping1 * X(5)) + (Properties.Damping2 * (X(8) - X(5))) - R1 + R2) / m1kLM
         ' Acceleration of lite 2 is compuited from lite 2 since ΣF has a derivation from assuming looking from lite 1 while the opposite direction.
-        X(9) = (X(3) - (Properties.Damping2 * (X(8) - X(5))) - tmpR24) / m2kLM
+        X(9) = (X(3) - (Properties.Damping2 * (X(8) - X(5))) - R2) / m2kLM
 
-        X(11) = tmpR24
+        X(11) = R2
         X(12) = 0.0
         X(13) = 0.0
         X(14) = 0.0
         X(15) = 0.0
-        X(16) = tmpR21
+        X(16) = R1
         ' Edge forces at time 0 are recorded as 0.
         _results.Add(X)
 
@@ -479,11 +474,11 @@ Public Class clsTDOF
         ' Loop points store displacement times 1000 and resistance divided by 1000; slot 2 stays
         ' 0.
         _Ydata(0) = X(10) * 1000
-        _Ydata(1) = tmpR24 / 1000
+        _Ydata(1) = R2 / 1000
         Me._HystereticLoop2.Add(_Ydata)
         Dim _Ydata1(2) As Double 'Hysteresis loop1
         _Ydata1(0) = X(4) * 1000
-        _Ydata1(1) = tmpR21 / 1000
+        _Ydata1(1) = R1 / 1000
         Me._HystereticLoop1.Add(_Ydata1)
         ' r only selects the start formula on the first pass and is never used as a row index.
         r = 1
@@ -497,7 +492,7 @@ Public Class clsTDOF
             ' the pulse ends at the table's last time.
             X(0) = _results(k)(0) + inc
             'Standard binary search
-            If X(0) >= 0 And X(0) <= pressureHistory(pressureHistory.GetUpperBound(0), 0) Then X(1) = Functions.Linterp_Standard_Binary_Search(pressureHistory, 0, 1, X(0), PreGetPressure + 1) Else X(1) = 0
+            If X(0) >= 0 And X(0) <= pressureHistory(pressureHistory.GetUpperBound(0), 0) Then X(1) = Functions.Linterp_Standard_Binary_Search(pressureHistory, 0, 1, X(0), LastPressureRow + 1) Else X(1) = 0
 
             X(2) = X(1) * Properties.Area1
             X(3) = X(1) * Properties.Area2
@@ -528,26 +523,26 @@ Public Class clsTDOF
             ' Must be computed before the resistance lookups that take it as input; the blowout
             ' and break checks also read it.
             X(10) = X(7) - X(4) ' delta_2 - 1
-            tmpR24 = Properties.Resistance2.GetGlassResistance(X(10), False)    ' response of lite 2 is governed by window's resistance. 
-            tmpR21 = Properties.Resistance1.GetSubstrateResistance(X(4), False) ' response of lite 1 consist of window's and substrate resistance      
+            R2 = Properties.Resistance2.GetGlassResistance(X(10), False)    ' response of lite 2 is governed by window's resistance. 
+            R1 = Properties.Resistance1.GetSubstrateResistance(X(4), False) ' response of lite 1 consist of window's and substrate resistance      
             ' Recomputed every step because getkLM depends on the current X(4); the lite 2 mass
             ' only switches once after yielding.
             m1kLM = Properties.Mass1 * Properties.Resistance1.getkLM(X(4))      ' response of lite 1 cannot be calculated from window's reisstance 
 
             'Once m1kLM is computed, use its input on ΣF = m*a to compute acceleration of lite 1
-            X(6) = (X(2) - (Properties.Damping1 * X(5)) + (Properties.Damping2 * (X(8) - X(5))) - tmpR21 + tmpR24) / m1kLM
+            X(6) = (X(2) - (Properties.Damping1 * X(5)) + (Properties.Damping2 * (X(8) - X(5))) - R1 + R2) / m1kLM
 
             ' Acceleration of lite 2 is compuited from lite 2 since ΣF has a derivation from assuming looking from lite 1 while the opposite direction.
             If Properties.Resistance2.HasYielded = False Then
                 ' HasYielded is read after GetGlassResistance has been given this step's X(10);
                 ' once it is true, lite 2 uses Mass2PostBreak.
-                X(9) = (X(3) - (Properties.Damping2 * (X(8) - X(5))) - tmpR24) / m2kLM
+                X(9) = (X(3) - (Properties.Damping2 * (X(8) - X(5))) - R2) / m2kLM
             ElseIf Properties.Resistance2.HasYielded = True Then
-                X(9) = (X(3) - (Properties.Damping2 * (X(8) - X(5))) - tmpR24) / m2kLMPostBreak
+                X(9) = (X(3) - (Properties.Damping2 * (X(8) - X(5))) - R2) / m2kLMPostBreak
             End If
 
-            X(11) = tmpR24
-            X(16) = tmpR21
+            X(11) = R2
+            X(16) = R1
 
             ' Deflection over pane thickness, used as the argument of the edge coefficients; e.g.
             ' X(10) = -0.012 and PaneThickness = 6 give 2.
@@ -600,11 +595,11 @@ Public Class clsTDOF
 
             Dim Ydata(2) As Double 'Hysteris loop2
             Ydata(0) = X(10) * 1000
-            Ydata(1) = tmpR24 / 1000
+            Ydata(1) = R2 / 1000
             Me._HystereticLoop2.Add(Ydata)
             Dim Ydata1(2) As Double 'Hysteresis loop1
             Ydata1(0) = X(4) * 1000
-            Ydata1(1) = tmpR21 / 1000
+            Ydata1(1) = R1 / 1000
             Me._HystereticLoop1.Add(Ydata1)
 
             'check for peak displacement of delta_2
@@ -613,12 +608,12 @@ Public Class clsTDOF
 
             ' Blowout in either direction ends the loop with Failed set. glassBroke only ends the
             ' loop; it is also set by the time limit and the stability test below.
-            If X(10) * 1000 > MaxR Then
+            If X(10) * 1000 > InboundBlowoutLimit Then
                 Failed = True
                 AnalysisStatus = "Window blowout during inbound displacement."
                 TDOFAnalysisOK = False
                 glassBroke = True
-            ElseIf X(10) * 1000 < NegativeMaxR Then
+            ElseIf X(10) * 1000 < ReboundBlowoutLimit Then
                 Failed = True
                 AnalysisStatus = "Window blowout during rebound displacement."
                 TDOFAnalysisOK = False
@@ -640,16 +635,16 @@ Public Class clsTDOF
                 ' Needs three rows to test whether the second-to-last |velocity of lite 2| is a
                 ' local peak, so a peak is found one step after it occurs. The signed velocity is
                 ' stored.
-                If Math.Abs(_results.Count) > 2 Then
+                If _results.Count > 2 Then
                     If Math.Abs(_results(_results.Count - 2)(8)) > Math.Abs(_results(_results.Count - 1)(8)) And Math.Abs(_results(_results.Count - 2)(8)) > Math.Abs(_results(_results.Count - 3)(8)) Then
-                        VariableTime.Add(_results(_results.Count - 2)(8))
+                        VelocityPeaks.Add(_results(_results.Count - 2)(8))
                     End If
                 End If
                 ' From the eleventh peak on, every step checks the latest peak against 0.05.
                 ' Without ConsiderHysteresis this test never runs, and the loop ends only on
                 ' blowout or MaxTime.
-                If VariableTime.Count > 10 Then
-                    If Math.Abs(VariableTime(VariableTime.Count - 1)) < 0.05 Then
+                If VelocityPeaks.Count > First_threshold Then
+                    If Math.Abs(VelocityPeaks(VelocityPeaks.Count - 1)) < 0.05 Then
                         Failed = False
                         AnalysisStatus = "OK: stable equilibrium achieved."
                         TDOFAnalysisOK = True
@@ -665,10 +660,8 @@ Public Class clsTDOF
         Dim BreakCoordinateNumber As Integer = FindPreBeakMaxRow(Properties.Resistance2.Rd_kLM, Properties.Resistance2.δy_pos)
         Dim MaxR_Units As Double = Properties.Resistance2.Rd_kLM(BreakCoordinateNumber).R / 1000
         Dim MaxR_delta_Units As Double = Properties.Resistance2.Rd_kLM(BreakCoordinateNumber).δ * 1000
-        ' TargetPos_δ holds the scaled Rpos_max and TargetPos_R the scaled δpos_max; below, each
-        ' is assigned to the property of the matching kind.
-        Dim TargetPos_δ As Double = Properties.Resistance2.Rpos_max / 1000
-        Dim TargetPos_R As Double = Properties.Resistance2.δpos_max * 1000
+        Dim TargetPos_R As Double = Properties.Resistance2.Rpos_max / 1000
+        Dim TargetPos_δ As Double = Properties.Resistance2.δpos_max * 1000
 
         ' PeakDelta_2 starts at 0 and only tracks positive X(10), so a break is judged on inbound
         ' displacement alone, against the δ of the highest pre-break resistance point.
@@ -684,8 +677,8 @@ Public Class clsTDOF
             MaxPreBreakDisplacement = MaxR_delta_Units
             MaxPreBreakResistance = MaxR_Units
 
-            MaxPostBreakDisplacement = TargetPos_R
-            MaxPostBreakResistance = TargetPos_δ
+            MaxPostBreakDisplacement = TargetPos_δ
+            MaxPostBreakResistance = TargetPos_R
         Else
             MaxPreBreakDisplacement = MaxR_delta_Units
             MaxPreBreakResistance = MaxR_Units
@@ -826,10 +819,6 @@ Public Class clsTDOF
         Dim xn2 As Double
 
         Dim fn2 As Double
-        Dim results_string As String = ""
-
-        results_string = results_string & "x: " & CStr(xn) & vbTab & "f: " & CStr(fn) & ControlChars.NewLine
-        results_string = results_string & "x: " & CStr(xn1) & vbTab & "f: " & CStr(fn1) & ControlChars.NewLine
 
         ' Stops when two successive residuals differ by 0.1 or less, not when a residual is near
         ' zero. If δm is 0, both starting residuals equal Rt*1000, the loop never runs and 5000 is
@@ -838,8 +827,6 @@ Public Class clsTDOF
 
             xn2 = xn1 - (((xn1 - xn) / (fn1 - fn)) * fn1)
             fn2 = ParkGambleMembraneSolution(xn2, AR, δm * 1000, Vb_Va, Rt * 1000)
-
-            results_string = results_string & "x: " & CStr(xn2) & vbTab & "f: " & CStr(fn2) & ControlChars.NewLine
 
             xn = xn1
             fn = fn1
