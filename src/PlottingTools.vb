@@ -112,7 +112,6 @@ Module PlottingTools
         Dim strb As String
 
         Dim list1 As New PointPairList()
-        Dim list2 As New PointPairList()
 
         For i As Integer = 0 To data.Count - 1
             strb = "Window Resistance" & vbCrLf
@@ -124,8 +123,6 @@ Module PlottingTools
         Next
 
 
-        Dim color As Drawing.Color
-        color = Drawing.Color.Black
         Dim myCurve As LineItem = myPane.AddCurve(curve_Y1_title, list1, Drawing.Color.Red, SymbolType.None)
         myCurve.Line.Color = Drawing.Color.Red
         myCurve.Line.Width = 2
@@ -152,8 +149,6 @@ Module PlottingTools
         Next
 
 
-        Dim color As Drawing.Color
-        color = Drawing.Color.Black
         Dim myCurve As LineItem = myPane.AddCurve(curve_Y1_title, list1, Drawing.Color.Red, SymbolType.None)
         myCurve.Line.Color = Drawing.Color.Red
         myCurve.Line.Width = 2
@@ -238,9 +233,6 @@ Module PlottingTools
     End Sub
     Public Sub plotData(graph As ZedGraph.ZedGraphControl, data As List(Of Double()), curve_title As String, x As Integer, y As Integer, fill_curve As Boolean, line_color As Color, line_width As Integer, line_style As Drawing2D.DashStyle, Optional limit_data_pts As Boolean = False, Optional tooltip As Boolean = False, Optional x_label As String = "", Optional y_label As String = "", Optional hide_legend_label As Boolean = False)
 
-        ' Sized for every row, though only rows on the step are filled; it only stages values for
-        ' the list.
-        Dim arr(data.Count - 1, 1) As Double
 
         Dim list As New PointPairList()
 
@@ -260,16 +252,14 @@ Module PlottingTools
         For i As Integer = 0 To data.Count - 1 Step GetEvery
 
             ' Every array in data must have elements at indices x and y.
-            arr(i, 0) = data(i)(x)
-            arr(i, 1) = data(i)(y)
 
             If tooltip Then
                 string_box = curve_title & vbCrLf
                 string_box += x_label & data(i)(x).ToString("n2") & vbCrLf
                 string_box += y_label & data(i)(y).ToString("n2") & vbCrLf
-                list.Add(arr(i, 0), arr(i, 1), string_box)
+                list.Add(data(i)(x), data(i)(y), string_box)
             Else
-                list.Add(arr(i, 0), arr(i, 1))
+                list.Add(data(i)(x), data(i)(y))
             End If
 
         Next
@@ -468,7 +458,6 @@ Module PlottingTools
         ' Get a reference to the GraphPane
         Dim myPane As GraphPane = graph.GraphPane
 
-        list = New PointPairList()
         list.Add(x1, y1)
         list.Add(x2, y2)
         Dim myCurve2 As LineItem = myPane.AddCurve(curve_title, list, Color.Transparent)
@@ -597,7 +586,6 @@ Module PlottingTools
         ' Get a reference to the GraphPane
         Dim myPane As GraphPane = graph.GraphPane
 
-        list = New PointPairList()
         list.Add(x1, y1)
         ' The transparent line leaves only the marker visible.
         Dim myCurve2 As LineItem = myPane.AddCurve(curve_title, list, Color.Transparent)
@@ -618,14 +606,13 @@ Module PlottingTools
     ''' </summary>
     Public Sub plotGlassBreakResistances(graph As ZedGraph.ZedGraphControl, PreBreakResistance As Double, PostBreakResistance As Double)
 
-        Dim list As New PointPairList()
 
         ' Get a reference to the GraphPane
         Dim myPane As GraphPane = graph.GraphPane
 
         Dim line As LineObj
 
-        Dim textLabel As New TextObj()
+        Dim textLabel As TextObj
 
         If PreBreakResistance > 0 Then
             line = New LineObj(Color.Black, myPane.XAxis.Scale.Min, PreBreakResistance, myPane.XAxis.Scale.Max, PreBreakResistance)
@@ -636,7 +623,7 @@ Module PlottingTools
             myPane.GraphObjList.Add(line)
 
             ' Label the line in the axis scale coordinate frame
-            textLabel = New TextObj("Design pre-break resistance", CDbl(0.98 * myPane.XAxis.Scale.Max), PreBreakResistance)
+            textLabel = New TextObj("Design pre-break resistance", 0.98 * myPane.XAxis.Scale.Max, PreBreakResistance)
             ' The label x is 98% of the X maximum, right- and bottom-aligned, so the text sits
             ' just above its line near the right edge; an X maximum of 200 puts its right end at
             ' 196.
@@ -659,7 +646,7 @@ Module PlottingTools
             myPane.GraphObjList.Add(line)
 
             ' Label the line in the axis scale coordinate frame
-            textLabel = New TextObj("Design membrane resistance", CDbl(0.98 * myPane.XAxis.Scale.Max), PostBreakResistance)
+            textLabel = New TextObj("Design membrane resistance", 0.98 * myPane.XAxis.Scale.Max, PostBreakResistance)
             textLabel.Location.CoordinateFrame = CoordType.AxisXYScale
             textLabel.Location.AlignH = AlignH.Right
             textLabel.Location.AlignV = AlignV.Bottom
@@ -744,16 +731,13 @@ Module PlottingTools
     ''' </summary>
     Public Sub DrawWindow(ByRef graph As ZedGraph.ZedGraphControl, data As List(Of Double()), curve_title As String, x As Integer, y As Integer, line_color As Color, line_width As Integer, line_style As Drawing2D.DashStyle, fill_color As Color)
 
-        Dim arr(data.Count - 1, 1) As Double
 
         Dim list As New PointPairList()
 
         For i As Integer = 0 To data.Count - 1
 
-            arr(i, 0) = data(i)(x)
-            arr(i, 1) = data(i)(y)
 
-            list.Add(arr(i, 0), arr(i, 1))
+            list.Add(data(i)(x), data(i)(y))
 
         Next
 

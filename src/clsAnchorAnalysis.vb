@@ -25,16 +25,12 @@ Public Class clsAnchorAnalysis
     ''' SubstrateProperties keeps its initializer instance.
     ''' </summary>
     Public Sub New(ByVal units As frmMain.Units)
-        Dim newTDOF As New clsTDOF
-        Me.TDOF = newTDOF
+        Me.TDOF = New clsTDOF
         Me.SoftwareUnits = units
         Me._AnalysisResults = New AnalysisResults(units)
-        Dim newGeneralInformation As New clsGeneralInformation
-        Me.GeneralInformation = newGeneralInformation
-        Dim newTDOFProperties As New clsTDOFProperties
-        Me._TDOFProperties = newTDOFProperties
-        Dim newAnchorDesign As New AnchorDesign
-        Me._AnchorDesign = newAnchorDesign
+        Me.GeneralInformation = New clsGeneralInformation
+        Me._TDOFProperties = New clsTDOFProperties
+        Me._AnchorDesign = New AnchorDesign
         Me._WindowSummary = New WindowSummary(units)
     End Sub
     Public Property AnchorDesign As AnchorDesign

@@ -236,11 +236,7 @@ Public Class clsResistanceCurve
     ''' Reads the curve only and changes no state.
     ''' </summary>
     Public Function getkLM(ByVal d As Double) As Double
-        Dim klm As Double
-        klm = Functions.Linterp_Standard_Binary_Search_klm(Me.Rd_kLM, d)
-
-        Return klm
-
+        Return Functions.Linterp_Standard_Binary_Search_klm(Me.Rd_kLM, d)
     End Function
     ''' <summary>
     ''' Without hysteresis this is a pure curve lookup that changes no state.

@@ -17,7 +17,7 @@ Public NotInheritable Class frmAbout
         ' Initialize all of the text displayed on the About Box.
         Me.LabelProductName.Text = My.Application.Info.ProductName
         ' This version text is fixed here and is not read from the assembly information.
-        Me.LabelVersion.Text = String.Format("Version 1.1.0")
+        Me.LabelVersion.Text = "Version 1.1.0"
         Me.LabelCopyright.Text = My.Application.Info.Copyright
         Me.LabelCompanyName.Text = My.Application.Info.CompanyName
         ' This replaces the description text the designer loads from resources.

@@ -27,15 +27,15 @@ Public Class frmAnchorList
         Clipboard.Clear()
 
         Dim sCopiedData As String = ""
-        For Me_index = 0 To Me.lstvMain.Columns.Count - 1
-            sCopiedData = sCopiedData & Me.lstvMain.Columns(Me_index).Text & vbTab
-        Next Me_index
+        For i = 0 To Me.lstvMain.Columns.Count - 1
+            sCopiedData = sCopiedData & Me.lstvMain.Columns(i).Text & vbTab
+        Next i
         sCopiedData = sCopiedData & vbCrLf
 
-        For Me_index = 0 To Me.lstvMain.Items.Count - 1
-            sCopiedData = sCopiedData & Me.lstvMain.Items(Me_index).Text.ToString() & vbTab & Me.lstvMain.Items(Me_index).SubItems(1).Text.ToString() & vbTab & Me.lstvMain.Items(Me_index).SubItems(2).Text.ToString() & vbCrLf
+        For i = 0 To Me.lstvMain.Items.Count - 1
+            sCopiedData = sCopiedData & Me.lstvMain.Items(i).Text & vbTab & Me.lstvMain.Items(i).SubItems(1).Text & vbTab & Me.lstvMain.Items(i).SubItems(2).Text & vbCrLf
 
-        Next Me_index
+        Next i
         Clipboard.SetText(sCopiedData)
     End Sub
 End Class

@@ -91,7 +91,7 @@ Public Class frmAppliedPressure
 
     Public Function getPr() As Double(,)
 
-        Dim r As Double(,) = New Double(2, 1) {}
+        Dim r As Double(,)
         ' The last grid row is the blank new-entry row, so it is left out. One blank row, or none
         ' (Mono raises RowsRemoved while the designer adds the columns), gives an empty array.
         ReDim r(Math.Max(grdAppliedPressure.Rows.Count - 2, -1), 1)

@@ -3,17 +3,16 @@ Public Class frmTesters
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim AR As Double
         DRC.LoadDynamicCoefficients()
-        AR = Double.Parse(txtAR.Text.ToString)
+        AR = Double.Parse(txtAR.Text)
         ' The lookups below compare AR exactly, so AR must hold the value returned by
         ' GetNearestAR, not the typed one.
         AR = DRC.GetNearestAR(AR)
 
         lblOutNearestAR.Text = AR
         ' The defaults give 25 / 5 = 5.0. A zero thickness gives Infinity rather than an error.
-        Dim ND As Double = Double.Parse(txtdm.Text.ToString) / Double.Parse(txtThickness.Text.ToString)
+        Dim ND As Double = Double.Parse(txtdm.Text) / Double.Parse(txtThickness.Text)
         lblOutND.Text = ND.ToString("n1")
         Dim x As Double
-        Dim output As Double
         x = DRC.VF_A.Find(Function(p) p.AR = AR).Coefficient(ND)
 
         lblOutVFA.Text = x.ToString("N2")

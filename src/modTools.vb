@@ -1,7 +1,6 @@
 Option Compare Text
 
 Imports System.ComponentModel
-Imports PopupControl
 Imports System.Reflection
 Imports System.IO
 Imports iTextSharp.text
@@ -82,11 +81,8 @@ Module modTools
     ''' </summary>
     Public Sub DisplayToolTip(ByRef sender As Object, title As String, message As String, icon As Integer)
 
-        Dim hwnd As IntPtr = sender.handle
-        Dim result As Integer
-
         'Call the Declare
-        result = XBalloonMsgShow(title, message, sender.Handle.ToInt32, _
+        XBalloonMsgShow(title, message, sender.Handle.ToInt32, _
                         GetParent(sender.Handle.ToInt32), 0, _
                         3, 1, 0, _
                         0, 0)
@@ -435,8 +431,7 @@ Module modTools
         If isItalic Then fStyle = fStyle Or FontStyle.Italic
         If isStrikeout Then fStyle = fStyle Or FontStyle.Strikeout
 
-        Dim currentFont As Font = New Font(fontName, fontSize, fStyle)
-        Return currentFont
+        Return New Font(fontName, fontSize, fStyle)
 
     End Function
 

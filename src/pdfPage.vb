@@ -9,10 +9,8 @@ Public Class pdfPage
         Get
             'Define the font and colour of the text in the footer
             Dim normal_color As iTextSharp.text.BaseColor = New iTextSharp.text.BaseColor(128, 128, 128)
-            ' A new font is built on every call. Style 0 is normal weight.
-            Dim footer_font As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Arial", 9, 0, normal_color)
-
-            Return footer_font
+            ' A new font is built on every call.
+            Return iTextSharp.text.FontFactory.GetFont("Arial", 9, iTextSharp.text.Font.NORMAL, normal_color)
         End Get
     End Property
 
@@ -47,11 +45,11 @@ Public Class pdfPage
         ' The logo is drawn at a quarter of its native size.
         logo.ScalePercent(25)
         Dim cell = New iTextSharp.text.pdf.PdfPCell(logo)
-        ' 2 means right-aligned, which puts the logo in the top right corner.
-        cell.HorizontalAlignment = 2
+        ' Right-aligned, which puts the logo in the top right corner.
+        cell.HorizontalAlignment = iTextSharp.text.Element.ALIGN_RIGHT
         cell.PaddingRight = 25
         cell.PaddingTop = 10
-        cell.Border = 0
+        cell.Border = iTextSharp.text.Rectangle.NO_BORDER
         PdfTable.AddCell(cell)
 
         'Relative positioning
@@ -64,18 +62,18 @@ Public Class pdfPage
         ' The two columns get equal widths by default.
         Dim PdfTable As New iTextSharp.text.pdf.PdfPTable(2)
         PdfTable.TotalWidth = doc.PageSize.Width
-        PdfTable.HorizontalAlignment = 1
+        PdfTable.HorizontalAlignment = iTextSharp.text.Element.ALIGN_CENTER
 
         'Create a paragraph with program name and user
         Dim paragraph As New iTextSharp.text.Paragraph("MiviRa Blast Resistant Window Anchor Design v1.0" & Environment.NewLine, footer)
         paragraph.Add("Anchor Design Output Report" & Environment.NewLine)
         ' The timestamp is taken each time a page ends, so pages of one report can show different
         ' minutes. "f" gives the long date with short time in the current culture.
-        paragraph.Add("Created: " & Date.Now.ToString("f") & " by  " & Environment.UserName.ToString())
+        paragraph.Add("Created: " & Date.Now.ToString("f") & " by  " & Environment.UserName)
 
         'Add program name and user on the left
         Dim cell = New iTextSharp.text.pdf.PdfPCell(paragraph)
-        cell.Border = 0
+        cell.Border = iTextSharp.text.Rectangle.NO_BORDER
         cell.PaddingLeft = 30
         ' The top of the table sits 10 points above the bottom margin. This padding adds space
         ' below the text.
@@ -86,8 +84,8 @@ Public Class pdfPage
         paragraph = New iTextSharp.text.Paragraph("Page " & doc.PageNumber, footer)
         'Create a cell and add teh page number, align so it is right aligned on the page
         cell = New iTextSharp.text.pdf.PdfPCell(paragraph)
-        cell.HorizontalAlignment = 2
-        cell.Border = 0
+        cell.HorizontalAlignment = iTextSharp.text.Element.ALIGN_RIGHT
+        cell.Border = iTextSharp.text.Rectangle.NO_BORDER
         cell.PaddingRight = 30
         PdfTable.AddCell(cell)
 
